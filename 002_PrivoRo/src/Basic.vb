@@ -1,0 +1,7 @@
+Partial Class Basic
+
+    Partial Public Class BasicTableDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+Partial Class Driverwork
+    Partial Public Class DriverworkTableDataTable
+
+
+    End Class
+End Class

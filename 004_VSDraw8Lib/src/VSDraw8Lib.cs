@@ -1,0 +1,322 @@
+namespace VSDraw8Lib
+{
+    using System;
+    using System.Runtime.InteropServices;
+    using System.Runtime.CompilerServices;
+    using stdole;
+
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public sealed class _IVSDrawEvents_SinkHelper : _IVSDrawEvents
+    {
+        public _IVSDrawEvents_ClickEventHandler m_ClickDelegate;
+
+        public _IVSDrawEvents_DblClickEventHandler m_DblClickDelegate;
+
+        public _IVSDrawEvents_MouseDownEventHandler m_MouseDownDelegate;
+
+        public _IVSDrawEvents_MouseMoveEventHandler m_MouseMoveDelegate;
+
+        public _IVSDrawEvents_MouseUpEventHandler m_MouseUpDelegate;
+
+        public _IVSDrawEvents_KeyDownEventHandler m_KeyDownDelegate;
+
+        public _IVSDrawEvents_KeyPressEventHandler m_KeyPressDelegate;
+
+        public _IVSDrawEvents_KeyUpEventHandler m_KeyUpDelegate;
+
+        public _IVSDrawEvents_ScrollEventHandler m_ScrollDelegate;
+
+        /// <summary>
+        /// Connection cookie for this sink. It stays 0 until something outside this class assigns
+        /// it, and the same value is needed later to disconnect the sink.
+        /// </summary>
+        public int m_dwCookie;
+
+
+        public void Click()
+        {
+            if (null != m_ClickDelegate)
+            {
+                m_ClickDelegate();
+                return;
+            }
+        }
+        public void DblClick()
+        {
+            if (null != m_DblClickDelegate)
+            {
+                m_DblClickDelegate();
+                return;
+            }
+        }
+        /// <summary>
+        /// The two shorts and two floats are passed on unchanged and in the same order. This method
+        /// does no conversion of units or coordinates.
+        /// </summary>
+        public void MouseDown(short a, short b, float c, float d)
+        {
+            if (null != m_MouseDownDelegate)
+            {
+                m_MouseDownDelegate(a, b, c, d);
+                return;
+            }
+        }
+        public void MouseMove(short a, short b, float c, float d)
+        {
+            if (null != m_MouseMoveDelegate)
+            {
+                m_MouseMoveDelegate(a, b, c, d);
+                return;
+            }
+        }
+        public void MouseUp(short a, short b, float c, float d)
+        {
+            if (null != m_MouseUpDelegate)
+            {
+                m_MouseUpDelegate(a, b, c, d);
+                return;
+            }
+        }
+        /// <summary>
+        /// The key code is passed by ref so a handler can change it, and the changed value goes
+        /// back to the control. With no handler attached, the value is returned unchanged.
+        /// </summary>
+        public void KeyDown(ref short a, short b)
+        {
+            if (null != m_KeyDownDelegate)
+            {
+                m_KeyDownDelegate(ref a, b);
+                return;
+            }
+        }
+        /// <summary>
+        /// The character code is passed by ref, so a handler's change to it reaches the control.
+        /// </summary>
+        public void KeyPress(ref short a)
+        {
+            if (null != m_KeyPressDelegate)
+            {
+                m_KeyPressDelegate(ref a);
+                return;
+            }
+        }
+        public void KeyUp(ref short a, short b)
+        {
+            if (null != m_KeyUpDelegate)
+            {
+                m_KeyUpDelegate(ref a, b);
+                return;
+            }
+        }
+        public void Scroll()
+        {
+            if (null != m_ScrollDelegate)
+            {
+                m_ScrollDelegate();
+                return;
+            }
+        }
+        /// <summary>
+        /// Internal, so only code in this assembly can create a sink. It starts with no handlers
+        /// and a zero cookie.
+        /// </summary>
+        internal _IVSDrawEvents_SinkHelper()
+            : base()
+        {
+            m_dwCookie = 0;
+            m_ClickDelegate = null;
+            m_DblClickDelegate = null;
+            m_MouseDownDelegate = null;
+            m_MouseMoveDelegate = null;
+            m_MouseUpDelegate = null;
+            m_KeyDownDelegate = null;
+            m_KeyPressDelegate = null;
+            m_KeyUpDelegate = null;
+            m_ScrollDelegate = null;
+        }
+    }
+    public enum AppearanceSettings
+    {
+        apFlat,
+        ap3D
+    }
+    public enum BorderStyleSettings
+    {
+        bsNone,
+        bsSingle
+    }
+    public enum BrushStyleSettings
+    {
+        bsSolid,
+        bsTransparent,
+        bsHorzLine,
+        bsVertLine,
+        bsDiagonalUp,
+        bsDiagonalDown,
+        bsCross,
+        bsDiagonalCross
+    }
+    public enum DrawActionSettings
+    {
+        daNone,
+        daClear,
+        daDraw,
+        daPrint,
+        daChoosePrint,
+        daCopy
+    }
+    public enum DrawBackStyleSettings
+    {
+        bkTransparent,
+        bkOpaque
+    }
+    public enum DrawTextAlignSettings
+    {
+        tadLeft,
+        tadCenter,
+        tadRight
+    }
+    public enum DrawSettings
+    {
+        doNothing,
+        doLine,
+        doRectangle,
+        doEllipse
+    }
+    /// <summary>
+    /// Each member is called through its DispId. Renaming a method here is harmless, but changing a
+    /// DispId or reordering members breaks calls into the control.
+    /// </summary>
+    [ComImport, Guid("905EF4F1-F1F9-46D3-B626-CD5BC0FE4CBE"), TypeLibType((short)0x1040)]
+    public interface IVSDraw
+    {
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-552), TypeLibFunc((short)0x40)]
+        void About();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-550)]
+        void Refresh();
+        /// <summary>
+        /// A let_ accessor assigns the property by value. The SpecialName attribute keeps the
+        /// accessor form that the type library describes.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(-522)]
+        void let_MouseIcon([In, MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IPictureDisp")] IPictureDisp pVal);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(-512)]
+        void let_Font([In, MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IFontDisp")] IFontDisp pVal);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(28), TypeLibFunc((short)0x400)]
+        void let_Picture([In, MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IPictureDisp")] IPictureDisp pVal);
+        /// <summary>
+        /// X2 and Y2 are optional variants. When they are omitted, nothing is marshalled for them,
+        /// and the control decides what to draw.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(31)]
+        void DrawLine(double X1, double Y1, [Optional, MarshalAs(UnmanagedType.Struct)] object X2, [Optional, MarshalAs(UnmanagedType.Struct)] object Y2);
+        /// <summary>
+        /// The two radius arguments are optional variants. Whether omitting them gives square
+        /// corners is decided by the control.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(32)]
+        void DrawRectangle(double X1, double Y1, double X2, double Y2, [Optional, MarshalAs(UnmanagedType.Struct)] object Radius1, [Optional, MarshalAs(UnmanagedType.Struct)] object Radius2);
+        /// <summary>
+        /// Start and End are optional variants, so callers may leave them out.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(33)]
+        void DrawEllipse(double X1, double Y1, double X2, double Y2, [Optional, MarshalAs(UnmanagedType.Struct)] object Start, [Optional, MarshalAs(UnmanagedType.Struct)] object End);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(34)]
+        void DrawCircle(double CenterX, double CenterY, double Radius, [Optional, MarshalAs(UnmanagedType.Struct)] object Start, [Optional, MarshalAs(UnmanagedType.Struct)] object End);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(35)]
+        void DrawPicture([MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IPictureDisp")] IPictureDisp Picture, double Left, double Top, double Width, double Height);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(36)]
+        void Clear();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(37)]
+        void Show();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(38)]
+        void Copy();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(39), TypeLibFunc((short)0x40)]
+        void Print();
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(40)]
+        void LoadDoc([MarshalAs(UnmanagedType.BStr)] string FileName);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(41)]
+        void SaveDoc([MarshalAs(UnmanagedType.BStr)] string FileName);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(56)]
+        void SetPageExtent(double PageWidth, double PageHeight);
+        /// <summary>
+        /// X and Y are converted in place. Pass variables, not copies you intend to reuse, because
+        /// the values are overwritten with page coordinates.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(57)]
+        void ClientToPage(ref float X, ref float Y);
+        /// <summary>
+        /// This works like ClientToPage but in the opposite direction, and it also overwrites both
+        /// arguments.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(58)]
+        void PageToClient(ref float X, ref float Y);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(61)]
+        void PrintDoc();
+        /// <summary>
+        /// This getter takes an argument, so it is exposed as a method rather than as a C#
+        /// property.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(63), TypeLibFunc((short)0x400)]
+        double get_TextWidth([MarshalAs(UnmanagedType.BStr)] string Text);
+    }
+    public enum MousePointerSettings
+    {
+        mpDefault,
+        mpArrow,
+        mpCross,
+        mpIBeam,
+        mpIcon,
+        mpSize,
+        mpSizeNESW,
+        mpSizeNS,
+        mpSizeNWSE,
+        mpSizeEW,
+        mpUpArrow,
+        mpHourglass,
+        mpNoDrop,
+        mpArrowHourGlass,
+        mpArrowQuestion,
+        mpSizeAll,
+        /// <summary>
+        /// This value is set explicitly, so it does not follow on from mpSizeAll. Members added
+        /// before it must not reuse its value.
+        /// </summary>
+        mpCustom = 0x63
+    }
+    public enum PenStyleSettings
+    {
+        psSolid,
+        psDash,
+        psDot,
+        psDashDot,
+        psDashDotDot,
+        psTransparent,
+        psInsideSolid
+    }
+}
