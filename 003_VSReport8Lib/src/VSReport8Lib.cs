@@ -431,6 +431,14 @@ namespace VSReport8Lib
     public virtual extern void RenderToFileWithLock(
       [MarshalAs(UnmanagedType.BStr)] string FileName,
       FileFormatSettings Format);
+
+    public virtual extern event _IVSReportEvents_OnOpenEventHandler OnOpen;
+    public virtual extern event _IVSReportEvents_OnCloseEventHandler OnClose;
+    public virtual extern event _IVSReportEvents_OnNoDataEventHandler OnNoData;
+    public virtual extern event _IVSReportEvents_OnPageEventHandler OnPage;
+    public virtual extern event _IVSReportEvents_OnFormatEventHandler OnFormat;
+    public virtual extern event _IVSReportEvents_OnPrintEventHandler OnPrint;
+    public virtual extern event _IVSReportEvents_OnErrorEventHandler OnError;
   }
 
   [ComVisible(false)]

@@ -663,6 +663,48 @@ namespace VSReport8Lib
             }
         }
 
+        event _IVSReportEvents_OnOpenEventHandler _IVSReportEvents_Event.OnOpen
+        {
+            add { add_OnOpen(value); }
+            remove { remove_OnOpen(value); }
+        }
+
+        event _IVSReportEvents_OnCloseEventHandler _IVSReportEvents_Event.OnClose
+        {
+            add { add_OnClose(value); }
+            remove { remove_OnClose(value); }
+        }
+
+        event _IVSReportEvents_OnNoDataEventHandler _IVSReportEvents_Event.OnNoData
+        {
+            add { add_OnNoData(value); }
+            remove { remove_OnNoData(value); }
+        }
+
+        event _IVSReportEvents_OnPageEventHandler _IVSReportEvents_Event.OnPage
+        {
+            add { add_OnPage(value); }
+            remove { remove_OnPage(value); }
+        }
+
+        event _IVSReportEvents_OnFormatEventHandler _IVSReportEvents_Event.OnFormat
+        {
+            add { add_OnFormat(value); }
+            remove { remove_OnFormat(value); }
+        }
+
+        event _IVSReportEvents_OnPrintEventHandler _IVSReportEvents_Event.OnPrint
+        {
+            add { add_OnPrint(value); }
+            remove { remove_OnPrint(value); }
+        }
+
+        event _IVSReportEvents_OnErrorEventHandler _IVSReportEvents_Event.OnError
+        {
+            add { add_OnError(value); }
+            remove { remove_OnError(value); }
+        }
+
         /// <summary>
         /// Throws InvalidCastException at construction if a is not a connection point container.
         /// Nothing is advised until the first add.

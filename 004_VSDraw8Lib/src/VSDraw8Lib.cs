@@ -284,6 +284,128 @@ namespace VSDraw8Lib
         [SpecialName]
         [DispId(63), TypeLibFunc((short)0x400)]
         double get_TextWidth([MarshalAs(UnmanagedType.BStr)] string Text);
+        [DispId(-515)]
+        int hWnd { get; }
+        [DispId(-514)]
+        bool Enabled { get; set; }
+        [DispId(-504)]
+        BorderStyleSettings BorderStyle { get; set; }
+        [DispId(-520)]
+        AppearanceSettings Appearance { get; set; }
+        [DispId(-501)]
+        uint BackColor { get; set; }
+        [DispId(-521)]
+        MousePointerSettings MousePointer { get; set; }
+        [DispId(-522)]
+        IPictureDisp MouseIcon { get; set; }
+        [DispId(-512)]
+        IFontDisp Font { get; set; }
+        [DispId(0)]
+        DrawActionSettings Action { set; }
+        [DispId(1)]
+        string FontName { get; set; }
+        [DispId(2)]
+        float FontSize { get; set; }
+        [DispId(3)]
+        bool FontBold { get; set; }
+        [DispId(4)]
+        bool FontItalic { get; set; }
+        [DispId(5)]
+        bool FontStrikethru { get; set; }
+        [DispId(6)]
+        bool FontUnderline { get; set; }
+        [DispId(7)]
+        short Version { get; set; }
+        [DispId(8)]
+        double ScaleLeft { get; set; }
+        [DispId(9)]
+        double ScaleWidth { get; set; }
+        [DispId(10)]
+        double ScaleTop { get; set; }
+        [DispId(11)]
+        double ScaleHeight { get; set; }
+        [DispId(13)]
+        DrawSettings Draw { set; }
+        [DispId(14)]
+        double X1 { get; set; }
+        [DispId(15)]
+        double Y1 { get; set; }
+        [DispId(16)]
+        double X2 { get; set; }
+        [DispId(17)]
+        double Y2 { get; set; }
+        [DispId(18)]
+        uint PenColor { get; set; }
+        [DispId(19)]
+        double PenWidth { get; set; }
+        [DispId(20)]
+        PenStyleSettings PenStyle { get; set; }
+        [DispId(21)]
+        uint BrushColor { get; set; }
+        [DispId(22)]
+        BrushStyleSettings BrushStyle { get; set; }
+        [DispId(23)]
+        uint TextColor { get; set; }
+        [DispId(24)]
+        double TextAngle { get; set; }
+        [DispId(25)]
+        DrawTextAlignSettings TextAlign { get; set; }
+        [DispId(26)]
+        DrawBackStyleSettings BackStyle { get; set; }
+        [DispId(27)]
+        string Text { set; }
+        [DispId(28)]
+        IPictureDisp Picture { get; set; }
+        [DispId(29)]
+        string Polygon { set; }
+        [DispId(30)]
+        string Polyline { set; }
+        [DispId(42)]
+        uint EmptyColor { get; set; }
+        [DispId(43)]
+        double PageWidth { get; set; }
+        [DispId(44)]
+        double PageHeight { get; set; }
+        [DispId(45)]
+        double LargeChangeHorz { get; set; }
+        [DispId(46)]
+        double LargeChangeVert { get; set; }
+        [DispId(47)]
+        double SmallChangeHorz { get; set; }
+        [DispId(48)]
+        double SmallChangeVert { get; set; }
+        [DispId(49)]
+        bool Track { get; set; }
+        [DispId(50)]
+        bool MouseScroll { get; set; }
+        [DispId(51)]
+        bool ProportionalBars { get; set; }
+        [DispId(52)]
+        double ScrollLeft { get; set; }
+        [DispId(53)]
+        double ScrollTop { get; set; }
+        [DispId(54)]
+        float LineSpacing { get; set; }
+        [DispId(55)]
+        double Zoom { get; set; }
+        [DispId(59)]
+        ZoomModeSettings ZoomMode { get; set; }
+        [DispId(60)]
+        string TextOut { set; }
+        [DispId(64)]
+        bool KeepTextAspect { get; set; }
+        [DispId(212)]
+        string AccessibleName { get; set; }
+        [DispId(213)]
+        string AccessibleDescription { get; set; }
+        [DispId(214)]
+        string AccessibleValue { get; set; }
+        [DispId(215)]
+        object AccessibleRole { get; set; }
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [SpecialName]
+        [DispId(62), TypeLibFunc((short)0x400)]
+        double get_TextHeight([MarshalAs(UnmanagedType.BStr)] string Text);
     }
     public enum MousePointerSettings
     {
