@@ -49,4 +49,41 @@ Module CommonFunction
         Next
     End Sub
 
+    '機能: 言語設定ファイルからダイアログタイトルとメッセージを読み込む関数
+    '引数:　なし
+    '戻値: gclRetOk - 正常, gclRetErr - 読み込めない値がある
+    Public Function fncLangageSet() As Long
+        Dim sbValue As New System.Text.StringBuilder(CommonHeader.gciIniStrMaxLength)
+        Dim lngRet As Long = gclRetOk
+
+        gstrLanguageFilePath = System.IO.Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) & "\Common.ini"
+
+        GetPrivateProfileString("Common", "DialogTitle", "", sbValue, sbValue.Capacity, gstrLanguageFilePath)
+        gstrDialogTitle = sbValue.ToString
+        If gstrDialogTitle = "" Then lngRet = gclRetErr
+
+        If fncMsgTableSet(strMsgSubMain, "SubMain") <> gclRetOk Then lngRet = gclRetErr
+        If fncMsgTableSet(strMsgIniSetting, "IniSetting") <> gclRetOk Then lngRet = gclRetErr
+
+        Return lngRet
+    End Function
+
+    '機能: メッセージテーブルの各キー(0列)の文字列を言語設定ファイルから1列に読み込む関数
+    '引数:　strTable - [IN/OUT]メッセージテーブル
+    '       strSection - [IN]言語設定ファイルのセクション名
+    '戻値: gclRetOk - 正常, gclRetErr - 読み込めないキーがある
+    Private Function fncMsgTableSet(ByVal strTable(,) As String, ByVal strSection As String) As Long
+        Dim sbValue As New System.Text.StringBuilder(CommonHeader.gciIniStrMaxLength)
+        Dim lngRet As Long = gclRetOk
+        Dim iLoop As Integer
+
+        For iLoop = 0 To strTable.GetLength(0) - 1
+            GetPrivateProfileString(strSection, strTable(iLoop, 0), "", sbValue, sbValue.Capacity, gstrLanguageFilePath)
+            strTable(iLoop, 1) = sbValue.ToString
+            If strTable(iLoop, 1) = "" Then lngRet = gclRetErr
+        Next
+
+        Return lngRet
+    End Function
+
 End Module

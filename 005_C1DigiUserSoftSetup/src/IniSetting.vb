@@ -43,4 +43,47 @@ Partial Public Class IniSetting
     Private Sub btnEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnd.Click
         End
     End Sub
+
+    Private Sub Start_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim sbValue As New System.Text.StringBuilder(gciIniStrMaxLength)
+
+        Me.Text = gstrDialogTitle
+        subSetCtrlTextFromLanguageFile(fncGetAllControls(Me), Me.Name)
+
+        GetPrivateProfileString(strIniDataFolderTable(0, 0), strIniDataFolderTable(0, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
+        txtDataFolder.Text = sbValue.ToString
+        GetPrivateProfileString(strIniStampable(0, 0), strIniStampable(0, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
+        txtLeftStamp.Text = sbValue.ToString
+        GetPrivateProfileString(strIniStampable(1, 0), strIniStampable(1, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
+        txtRightStamp.Text = sbValue.ToString
+    End Sub
+
+    Private Sub btnSetting_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim strRoot As String = ""
+        Dim intRet As Integer = 1
+        Dim iLoop As Integer
+
+        If txtDataFolder.Text.Trim <> "" Then strRoot = System.IO.Path.GetPathRoot(txtDataFolder.Text)
+
+        ' The data folder itself may not exist yet; its drive must.
+        If strRoot = "" OrElse Not System.IO.Directory.Exists(strRoot) Then
+            MsgBox(strMsgIniSetting(1, 1), MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, gstrDialogTitle)
+            txtDataFolder.Focus()
+            Exit Sub
+        End If
+
+        For iLoop = 0 To strIniDataFolderTable.GetLength(0) - 1
+            If WritePrivateProfileString(strIniDataFolderTable(iLoop, 0), strIniDataFolderTable(iLoop, 1), txtDataFolder.Text, gstrIniFilePath) = 0 Then intRet = 0
+        Next
+        If WritePrivateProfileString(strIniStampable(0, 0), strIniStampable(0, 1), txtLeftStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
+        If WritePrivateProfileString(strIniStampable(1, 0), strIniStampable(1, 1), txtRightStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
+
+        If intRet = 0 Then
+            MsgBox(strMsgIniSetting(3, 1), MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, gstrDialogTitle)
+            Exit Sub
+        End If
+
+        MsgBox(strMsgIniSetting(2, 1), MsgBoxStyle.Information + MsgBoxStyle.OKOnly, gstrDialogTitle)
+        Me.Close()
+    End Sub
 End Class
