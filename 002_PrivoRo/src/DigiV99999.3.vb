@@ -689,7 +689,7 @@ Partial Public Class DigiV99999
     '''<history>
     '''      2016.12.12  v1.1.0 新規作成
     ''' </history>
-    Public Function FncRebootErrMsg(ByVal pMsgArea As String, ByVal pMsgMsg As String, ByRef pErrMsg As String) As Boolean
+    Public Function FncRebootErrMsg(ByVal pMsgArea As String, ByVal pMsgMsg As String, Optional ByRef pErrMsg As String = "") As Boolean
         Dim enc As System.Text.Encoding
         Dim MsgWork As String
         Dim MsgWork1 As String

@@ -679,10 +679,10 @@ Partial Public Class DigiV99999
     ''' </summary>
     Public Declare Function GetPrivateProfileInt Lib "Kernel32" _
                                                 Alias "GetPrivateProfileIntA" _
-                                                (ByVal lpApplicationName As String, _
-                                                 ByVal lpKeyName As String, _
+                                                (<MarshalAs(UnmanagedType.LPStr)> ByVal lpApplicationName As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, _
                                                  ByVal nDefault As Int32, _
-                                                 ByVal lpFileName As String) As Int32
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As String) As Int32
 
     ''' <summary>
     ''' lpReturnedString must be created with a capacity of at least nSize characters. Longer
@@ -692,12 +692,12 @@ Partial Public Class DigiV99999
     ''' </summary>
     Public Declare Function GetPrivateProfileString Lib "Kernel32" _
                                                 Alias "GetPrivateProfileStringA" _
-                                                (ByVal lpApplicationName As String, _
-                                                 ByVal lpKeyName As String, _
-                                                 ByVal lpDefault As String, _
+                                                (<MarshalAs(UnmanagedType.LPStr)> ByVal lpApplicationName As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpDefault As String, _
                                                  ByVal lpReturnedString As System.Text.StringBuilder, _
                                                  ByVal nSize As Int32, _
-                                                 ByVal lpFileName As String) As Int32
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As String) As Int32
 
     ''' <summary>
     ''' Nothing as lpKeyName deletes the whole section, and Nothing as lpString deletes the key.
@@ -706,10 +706,10 @@ Partial Public Class DigiV99999
     ''' </summary>
     Public Declare Function WritePrivateProfileString Lib "Kernel32" _
                                                 Alias "WritePrivateProfileStringA" _
-                                                (ByVal lpApplicationName As String, _
-                                                 ByVal lpKeyName As String, _
-                                                 ByVal lpString As String, _
-                                                 ByVal lpFileName As String) As Int32
+                                                (<MarshalAs(UnmanagedType.LPStr)> ByVal lpApplicationName As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, _
+                                                 <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As String) As Int32
 #End Region
 
 

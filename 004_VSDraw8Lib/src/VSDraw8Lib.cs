@@ -154,7 +154,8 @@ namespace VSDraw8Lib
         bsDiagonalUp,
         bsDiagonalDown,
         bsCross,
-        bsDiagonalCross
+        bsDiagonalCross,
+        flexBrushSolid = bsSolid
     }
     public enum DrawActionSettings
     {
@@ -174,14 +175,21 @@ namespace VSDraw8Lib
     {
         tadLeft,
         tadCenter,
-        tadRight
+        tadRight,
+        taLeftTop = tadLeft,
+        taCenterTop = tadCenter,
+        taRightTop = tadRight,
+        flexTextBaseLeft = tadLeft,
+        flexTextBaseRight = tadRight
     }
     public enum DrawSettings
     {
         doNothing,
         doLine,
         doRectangle,
-        doEllipse
+        doEllipse,
+        flexDrawLine = doLine,
+        vsdLine = doLine
     }
     /// <summary>
     /// Each member is called through its DispId. Renaming a method here is harmless, but changing a

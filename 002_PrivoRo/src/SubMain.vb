@@ -1,0 +1,42 @@
+Option Strict Off
+Option Explicit On
+
+''' <summary>
+''' 起動処理: 設定ファイルとマスターを読み込み、デジタコライブラリを開いて最初の画面を表示する
+''' </summary>
+Module SubMain
+
+    Public CLS99999 As DigiV99999
+
+    '起動引数で指定できる画面ID
+    Public Const PG_FormID_DigiV01300F As String = "DigiV01300F"     'カード初期化
+    Public Const PG_FormID_DigiV01810F As String = "DigiV01810F"     'バックアップ・データ取込
+
+    Public Sub Main(ByVal strCmdLine() As String)
+        Dim strErrMsg As String = ""
+        Dim intRWNumber As Integer = 0
+        Dim intRet As Integer
+
+        CLS99999 = New DigiV99999
+        CLS99999.gcIniName = Environment.ExpandEnvironmentVariables("%ALLUSERSPROFILE%") & "\Application Data\DigiUserSoftData\C1DigiUserSoft.ini"
+
+        If CLS99999.FncIniRead(strErrMsg) = False Then Exit Sub
+        If CLS99999.FncMasterRead(strErrMsg) = False Then Exit Sub
+
+        intRet = DigiV99999.DTSA_Open(0, intRWNumber, CLS99999.gcIniName)
+        If intRet <> 0 Then
+            CLS99999.FncDLLErr(intRet)
+            Exit Sub
+        End If
+
+        Application.EnableVisualStyles()
+        If strCmdLine.Length > 0 AndAlso strCmdLine(0) = PG_FormID_DigiV01300F Then
+            Application.Run(New DigiV01300F)
+        Else
+            Application.Run(New DigiV01810F)
+        End If
+
+        DigiV99999.DTSA_Close(0)
+    End Sub
+
+End Module
