@@ -1845,6 +1845,80 @@ namespace AxVSDraw8Lib
         }
 
         /// <summary>
+        /// Where AxHost hosts no ActiveX control (it throws here off Windows), the control is the
+        /// managed class that carries this CLSID as its ProgId, created as CreateObject finds a
+        /// class. Its events reach the multicaster through the control's own events (not through
+        /// CreateSink: a ConnectionPointCookie there cannot even be finalized), and it shows itself
+        /// as a child of this control's window, which Control.CreateHandle makes.
+        /// </summary>
+        protected override void CreateHandle()
+        {
+            if (this.ocx == null)
+            {
+                this.ocx = (VSDraw8Lib.IVSDraw)Microsoft.VisualBasic.Interaction.CreateObject("{a2b1d983-b1a8-48f9-8b4b-f8fd75df9ab7}", "");
+                this.eventMulticaster = new AxVSDrawEventMulticaster(this);
+                VSDraw8Lib._IVSDrawEvents_Event events = (VSDraw8Lib._IVSDrawEvents_Event)this.ocx;
+                events.Click += this.eventMulticaster.Click;
+                events.DblClick += this.eventMulticaster.DblClick;
+                events.MouseDown += this.eventMulticaster.MouseDown;
+                events.MouseMove += this.eventMulticaster.MouseMove;
+                events.MouseUp += this.eventMulticaster.MouseUp;
+                events.KeyDown += this.eventMulticaster.KeyDown;
+                events.KeyPress += this.eventMulticaster.KeyPress;
+                events.KeyUp += this.eventMulticaster.KeyUp;
+                events.Scroll += this.eventMulticaster.Scroll;
+            }
+            controlCreateHandle(this);
+            Control control = (Control)this.ocx;
+            control.Dock = DockStyle.Fill;
+            this.Controls.Add(control);
+        }
+
+        /// <summary>
+        /// Control.CreateHandle, called past AxHost's override.
+        /// </summary>
+        private static readonly Action<Control> controlCreateHandle = ControlCreateHandle();
+
+        private static Action<Control> ControlCreateHandle()
+        {
+            System.Reflection.Emit.DynamicMethod method = new System.Reflection.Emit.DynamicMethod("ControlCreateHandle", null, new Type[] { typeof(Control) }, typeof(AxVSDraw), true);
+            System.Reflection.Emit.ILGenerator il = method.GetILGenerator();
+            il.Emit(System.Reflection.Emit.OpCodes.Ldarg_0);
+            il.Emit(System.Reflection.Emit.OpCodes.Call, typeof(Control).GetMethod("CreateHandle", BindingFlags.Instance | BindingFlags.NonPublic));
+            il.Emit(System.Reflection.Emit.OpCodes.Ret);
+            return (Action<Control>)method.CreateDelegate(typeof(Action<Control>));
+        }
+
+        /// <summary>
+        /// The control's properties are valid once it exists.
+        /// </summary>
+        protected new bool PropsValid()
+        {
+            return this.ocx != null;
+        }
+
+        /// <summary>
+        /// OLE_COLOR conversions for the color properties.
+        /// </summary>
+        protected new static uint GetOleColorFromColor(System.Drawing.Color color)
+        {
+            return (uint)System.Drawing.ColorTranslator.ToOle(color);
+        }
+
+        protected new static System.Drawing.Color GetColorFromOleColor(uint color)
+        {
+            return System.Drawing.ColorTranslator.FromOle((int)color);
+        }
+
+        /// <summary>
+        /// The control's font, or the default font where the control has none to hand over.
+        /// </summary>
+        protected new static System.Drawing.Font GetFontFromIFont(object font)
+        {
+            return font as System.Drawing.Font ?? Control.DefaultFont;
+        }
+
+        /// <summary>
         /// AxHost calls this after the control is created. Every member of this class depends on
         /// the ocx field set here.
         /// </summary>
