@@ -1,0 +1,127 @@
+Imports PrivoRo
+
+' PrivoRo's jobs through its start, its forms and the tachograph library stand-in, each test on a
+' new shared settings folder.
+Public Class PrivoRoTests
+    Private ReadOnly profile As String = NewProfile()
+
+    Private Shared Function Cls() As DigiV99999
+        Return SubMain.CLS99999
+    End Function
+
+    ' Runs Sub Main; while its first form is open, reads it, then closes every window.
+    Private Shared Function RunMain(ByVal args() As String, ByVal read As Func(Of Form, String)) As String
+        Dim shown As String = Nothing
+        Using New ModalCloser(
+            Sub()
+                If shown Is Nothing AndAlso Application.OpenForms.Count > 0 Then shown = read(Application.OpenForms(0))
+            End Sub)
+            SubMain.Main(args)
+        End Using
+        Return shown
+    End Function
+
+    ' Imports the files through the data import button; the list form that follows is closed.
+    Private Shared Function Import(ByVal form As DigiV01810F, ByVal file As String) As List(Of String)
+        Using closer As New ModalCloser(Nothing, form) With {.FileName = file}
+            form.cmdDataRead.PerformClick()
+            Return closer.Closed
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StartOpensCardInitialisationOrDataManagement()
+        Dim shown As String = RunMain({"DigiV01300F"}, Function(f) f.Name & " " & CType(f, DigiV01300F).cmbCrew.Items.Count)
+        Assert.Equal("DigiV01300F 3", shown)
+
+        shown = RunMain({}, Function(f) f.Name & " " & CType(f, DigiV01810F).cmbFee.Value)
+        Assert.Equal("DigiV01810F 400", shown)
+        Assert.Equal(Path.Combine(profile, "Application Data", "DigiUserSoftData", "Language.ini").Replace("/", "\"), Cls().grPathName.StrLanguageFile.Replace("/", "\"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportStoresTheRecordListsItAndDeletesTheSource()
+        StartAsMain(profile)
+        Dim trip As String = TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10)
+        Using form As New DigiV01810F
+            form.Show()
+            Dim closed As List(Of String) = Import(form, trip)
+
+            Dim saved As String = Path.Combine(DataFolder(profile), "Data", "Public", "RecData", "20261214", "00000001_00000045_001.bin")
+            Assert.True(File.Exists(saved))
+            Assert.Equal({saved}, Cls().dtsFileList)
+            Assert.Equal({"DialogForm", "DigiV00108F"}, closed)
+            Assert.False(File.Exists(trip))
+
+            ' The same driver and car on the same day get the next number.
+            Import(form, TripFile(#12/14/2026 1:00:00 PM#, 1, 45, "山田 太郎", 10))
+            Assert.EndsWith("00000001_00000045_002.bin", Cls().dtsFileList(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportOfAFileThatIsNoDataFileShowsTheLibraryError()
+        StartAsMain(profile)
+        Dim notData As String = Path.GetTempFileName()
+        File.WriteAllText(notData, "hello")
+        Using form As New DigiV01810F
+            form.Show()
+            Dim closed As List(Of String) = Import(form, notData)
+
+            ' The library's message (shown twice, in the file loop and after it), no list, the
+            ' file kept.
+            Assert.Equal({"DialogForm", "MessageBoxForm", "MessageBoxForm"}, closed)
+            Assert.True(File.Exists(notData))
+        End Using
+    End Sub
+
+    ' Imports the trips as the import button does, then opens the first in the data view from the
+    ' imported list and reads the view while it is open.
+    Private Shared Function View(ByVal read As Func(Of DigiV00200F, String()), ByVal ParamArray trips() As String) As String()
+        Dim shown As String() = Nothing
+        Using form As New DigiV01810F
+            form.Show()
+            Dim files As New List(Of String)
+            For Each trip As String In trips
+                Import(form, trip)
+                files.AddRange(Cls().dtsFileList)
+            Next
+            Cls().dtsFileList = files.ToArray()
+        End Using
+        Using list As New DigiV00108F
+            list.Show()
+            Using New ModalCloser(
+                Sub()
+                    Dim v As DigiV00200F = Application.OpenForms.OfType(Of DigiV00200F)().FirstOrDefault()
+                    If v IsNot Nothing AndAlso shown Is Nothing Then shown = read(v)
+                End Sub, list)
+                list.cmdShow.PerformClick()
+            End Using
+        End Using
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub ViewShowsTheChosenRecord()
+        StartAsMain(profile)
+        Dim shown As String() = View(Function(v) {v.CmbCrew_Degi.Text, v.LblCarNo_Degi.Text, v.LblRecStart_Degi.Text, v.LblRecTime_Degi.Text,
+                                                  v.LblDistanceInfo_Degi.Text, v.LblDriveTimeInfo_Degi.Text, v.LblMaxSpeedInfo_Degi.Text, v.TxtArea1_Degi.Text,
+                                                  String.Join(",", v.CmbDateSelect_Degi.Items.Cast(Of Object)())},
+                                     TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))
+
+        Assert.Equal({"山田 太郎", "品川100あ45", "2026/12/14 08:00:00", "00:12:07"}, shown.Take(4))
+        Assert.Matches("^10\.0[0-9]*km$", shown(4))
+        Assert.Equal({"00:10:07", "60", "東京", "2026/12/14"}, shown.Skip(5))
+        Assert.Equal("1", Cls().gStrJyomuinCd.TrimStart("0"c))
+        Assert.Equal("001", Cls().gStrEdaNo)
+    End Sub
+
+    <Fact>
+    Public Sub ARecordOverMidnightOffersBothDays()
+        StartAsMain(profile)
+        Dim shown As String() = View(Function(v) v.CmbDateSelect_Degi.Items.Cast(Of Object)().Select(Function(o) o.ToString()).ToArray(),
+                                     TripFile(#12/14/2026 11:55:00 PM#, 2, 46, "佐藤 花子", 10))
+
+        Assert.Equal({"2026/12/14", "2026/12/15"}, shown)
+    End Sub
+End Class
