@@ -1,11 +1,13 @@
 ' Test helper: while a modal window of the program is open, a timer answers it. Each tick first
-' calls the check, then answers every open form except the one the test keeps, with its accept
-' button (OK) where it has one and accept is set, else by closing it, and records the type names
-' of the forms it answered (message boxes and dialogs). An open-file dialog is given FileName.
+' calls the check, then answers once every open form except the one the test keeps: an open-file
+' dialog with FileName, else with its accept button (OK, Yes) where it has one and accept is set,
+' else by closing it. The answer runs after the tick, so that a question it raises is answered
+' too. The type names of the answered forms are kept (message boxes and dialogs).
 Friend Class ModalCloser
     Implements IDisposable
 
     Private ReadOnly timer As New Timer With {.Interval = 300}
+    Private ReadOnly answered As New HashSet(Of Form)
     Public ReadOnly Closed As New List(Of String)
     Public FileName As String
 
@@ -14,16 +16,16 @@ Friend Class ModalCloser
             Sub()
                 If onTick IsNot Nothing Then onTick()
                 For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                    If f IsNot keep Then
+                    If f IsNot keep AndAlso answered.Add(f) Then
                         Closed.Add(f.GetType().Name)
+                        Dim answer As Action = AddressOf f.Close
                         If FileName IsNot Nothing AndAlso f.GetType().Name = "DialogForm" Then
                             f.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = FileName
-                            f.AcceptButton.PerformClick()
+                            answer = AddressOf f.AcceptButton.PerformClick
                         ElseIf accept AndAlso f.AcceptButton IsNot Nothing Then
-                            f.AcceptButton.PerformClick()
-                        Else
-                            f.Close()
+                            answer = AddressOf f.AcceptButton.PerformClick
                         End If
+                        f.BeginInvoke(answer)
                     End If
                 Next
             End Sub

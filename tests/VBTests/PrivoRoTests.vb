@@ -75,26 +75,31 @@ Public Class PrivoRoTests
         End Using
     End Sub
 
-    ' Imports the trips as the import button does, then opens the first in the data view from the
-    ' imported list and reads the view while it is open.
-    Private Shared Function View(ByVal read As Func(Of DigiV00200F, String()), ByVal ParamArray trips() As String) As String()
-        Dim shown As String() = Nothing
+    ' Imports the trips as the import button does; the saved files.
+    Private Shared Function ImportTrips(ByVal ParamArray trips() As String) As String()
+        Dim files As New List(Of String)
         Using form As New DigiV01810F
             form.Show()
-            Dim files As New List(Of String)
             For Each trip As String In trips
                 Import(form, trip)
                 files.AddRange(Cls().dtsFileList)
             Next
-            Cls().dtsFileList = files.ToArray()
         End Using
+        Return files.ToArray()
+    End Function
+
+    ' Opens the first file in the data view from the imported list and, while the view is open,
+    ' reads it (and may work in it); then every window is closed, its questions answered Yes.
+    Private Shared Function View(ByVal read As Func(Of DigiV00200F, String()), ByVal ParamArray files() As String) As String()
+        Dim shown As String() = Nothing
+        Cls().dtsFileList = files
         Using list As New DigiV00108F
             list.Show()
             Using New ModalCloser(
                 Sub()
                     Dim v As DigiV00200F = Application.OpenForms.OfType(Of DigiV00200F)().FirstOrDefault()
                     If v IsNot Nothing AndAlso shown Is Nothing Then shown = read(v)
-                End Sub, list)
+                End Sub, list, accept:=True)
                 list.cmdShow.PerformClick()
             End Using
         End Using
@@ -107,7 +112,7 @@ Public Class PrivoRoTests
         Dim shown As String() = View(Function(v) {v.CmbCrew_Degi.Text, v.LblCarNo_Degi.Text, v.LblRecStart_Degi.Text, v.LblRecTime_Degi.Text,
                                                   v.LblDistanceInfo_Degi.Text, v.LblDriveTimeInfo_Degi.Text, v.LblMaxSpeedInfo_Degi.Text, v.TxtArea1_Degi.Text,
                                                   String.Join(",", v.CmbDateSelect_Degi.Items.Cast(Of Object)())},
-                                     TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))
+                                     ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10)))
 
         Assert.Equal({"山田 太郎", "品川100あ45", "2026/12/14 08:00:00", "00:12:07"}, shown.Take(4))
         Assert.Matches("^10\.0[0-9]*km$", shown(4))
@@ -120,8 +125,48 @@ Public Class PrivoRoTests
     Public Sub ARecordOverMidnightOffersBothDays()
         StartAsMain(profile)
         Dim shown As String() = View(Function(v) v.CmbDateSelect_Degi.Items.Cast(Of Object)().Select(Function(o) o.ToString()).ToArray(),
-                                     TripFile(#12/14/2026 11:55:00 PM#, 2, 46, "佐藤 花子", 10))
+                                     ImportTrips(TripFile(#12/14/2026 11:55:00 PM#, 2, 46, "佐藤 花子", 10)))
 
         Assert.Equal({"2026/12/14", "2026/12/15"}, shown)
+    End Sub
+
+    <Fact>
+    Public Sub EditedNamesAreSavedIntoTheRecord()
+        StartAsMain(profile)
+        Dim files As String() = ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))
+
+        ' A new driver and area, registered: the record is written and named for the new driver.
+        View(Function(v)
+                 v.CmbCrew_Degi.SelectedValue = 2
+                 v.TxtArea2_Degi.Text = "横浜"
+                 v.CmdRun_Degi.PerformClick()
+                 Return {v.CmdRun_Degi.Enabled.ToString()}
+             End Function, files)
+        Dim renamed As String = files(0).Replace("00000001_00000045", "00000002_00000045")
+        Assert.False(File.Exists(files(0)))
+        Assert.Equal({"佐藤 花子", "横浜"}, View(Function(v) {v.CmbCrew_Degi.Text, v.TxtArea2_Degi.Text}, renamed))
+
+        ' Closing with unsaved edits asks first; Yes saves them.
+        View(Function(v)
+                 v.TxtArea3_Degi.Text = "川崎"
+                 Return {v.CmdRun_Degi.Enabled.ToString()}
+             End Function, renamed)
+        Assert.Equal({"川崎"}, View(Function(v) {v.TxtArea3_Degi.Text}, renamed))
+    End Sub
+
+    <Fact>
+    Public Sub TextCheckRejectsEmptyLongBadAndWrongWidthTexts()
+        Dim cls As New DigiV99999
+        Dim msg As String = ""
+        Assert.Equal(0, cls.FncTextChk("東京", True, 20, 0, msg))
+        Assert.Equal(-1, cls.FncTextChk(" ", False, 20, 0, msg))
+        Assert.Equal(0, cls.FncTextChk("", True, 20, 0, msg))
+        Assert.Equal(-2, cls.FncTextChk("あいうえおかきくけこさ", True, 20, 0, msg))
+        Assert.Equal(0, cls.FncTextChk("あいうえおかきくけこ", True, 20, 0, msg))
+        Assert.Equal(-3, cls.FncTextChk("東京,横浜", True, 20, 0, msg))
+        Assert.Equal(-3, cls.FncTextChk("東京""", True, 20, 0, msg))
+        Assert.Equal(-4, cls.FncTextChk("ABC", True, 20, 2, msg))
+        Assert.Equal(-4, cls.FncTextChk("東京", True, 20, 1, msg))
+        Assert.Equal(0, cls.FncTextChk("ABC", True, 20, 1, msg))
     End Sub
 End Class
