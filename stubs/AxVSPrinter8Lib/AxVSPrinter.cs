@@ -176,6 +176,7 @@ namespace AxVSPrinter8Lib
             var format = new StringFormat { LineAlignment = StringAlignment.Center };
             format.Alignment = TextAlign == TextAlignSettings.taCenterMiddle ? StringAlignment.Center
                 : TextAlign == TextAlignSettings.taRightMiddle ? StringAlignment.Far : StringAlignment.Near;
+            format.FormatFlags |= StringFormatFlags.NoClip;
             if (!wordWrap) format.FormatFlags |= StringFormatFlags.NoWrap;
             FontStyle style = (FontBold ? FontStyle.Bold : FontStyle.Regular) | (FontUnderline ? FontStyle.Underline : FontStyle.Regular);
             var font = new Font(FontName, FontSize * 20f, style, GraphicsUnit.Pixel);   // points in twips
