@@ -2,12 +2,12 @@
 ' calls the check, then answers once every open form except the one the test keeps: an open-file
 ' dialog with FileName, else with its accept button (OK, Yes) where it has one and accept is set,
 ' else by closing it. The answer runs after the tick, so that a question it raises is answered
-' too. The type names of the answered forms are kept (message boxes and dialogs).
+' too (a form put in Answered is left open). The type names of the answered forms are kept.
 Friend Class ModalCloser
     Implements IDisposable
 
     Private ReadOnly timer As New Timer With {.Interval = 300}
-    Private ReadOnly answered As New HashSet(Of Form)
+    Public ReadOnly Answered As New HashSet(Of Form)
     Public ReadOnly Closed As New List(Of String)
     Public FileName As String
 
@@ -16,7 +16,7 @@ Friend Class ModalCloser
             Sub()
                 If onTick IsNot Nothing Then onTick()
                 For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                    If f IsNot keep AndAlso answered.Add(f) Then
+                    If f IsNot keep AndAlso Answered.Add(f) Then
                         Closed.Add(f.GetType().Name)
                         Dim answer As Action = AddressOf f.Close
                         If FileName IsNot Nothing AndAlso f.GetType().Name = "DialogForm" Then

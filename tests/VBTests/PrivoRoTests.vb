@@ -169,4 +169,61 @@ Public Class PrivoRoTests
         Assert.Equal(-4, cls.FncTextChk("東京", True, 20, 1, msg))
         Assert.Equal(0, cls.FncTextChk("ABC", True, 20, 1, msg))
     End Sub
+
+    ' Opens the record in the data view, presses its print button and answers the print mode
+    ' dialog (choose sets the span; accepted with OK, else cancelled); the view is closed when no
+    ' other window is left. The answered windows.
+    Private Shared Function Print(ByVal file As String, ByVal choose As Action(Of DigiV00206D), ByVal ok As Boolean) As List(Of String)
+        Cls().dtsFileList = {file}
+        Using list As New DigiV00108F
+            list.Show()
+            Dim closer As ModalCloser = Nothing
+            closer = New ModalCloser(
+                Sub()
+                    Dim v As DigiV00200F = Application.OpenForms.OfType(Of DigiV00200F)().FirstOrDefault()
+                    Dim d As DigiV00206D = Application.OpenForms.OfType(Of DigiV00206D)().FirstOrDefault()
+                    If d IsNot Nothing Then choose(d)
+                    If v Is Nothing Then Exit Sub
+                    If closer.Answered.Add(v) Then
+                        v.BeginInvoke(New Action(AddressOf v.CmdPrint_Degi.PerformClick))
+                    ElseIf Application.OpenForms.Count = 2 Then
+                        v.BeginInvoke(New Action(AddressOf v.Close))
+                    End If
+                End Sub, list, accept:=ok)
+            list.cmdShow.PerformClick()
+            closer.Dispose()
+            Return closer.Closed
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub PrintShowsTheDailyReportForTheChosenSpan()
+        StartAsMain(profile)
+        Dim file As String = ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))(0)
+
+        Assert.Equal({"DigiV00206D", "DigiV00106F"}, Print(file, Sub(d) d.Rad24H.Checked = True, True))
+        Assert.Equal({"DigiV00206D", "DigiV00106F"}, Print(file, Sub(d) d.Rad8H.Checked = True, True))
+        Assert.Equal({"DigiV00206D", "DigiV00106F"}, Print(file, Sub(d) d.Rad4M.Checked = True, True))
+        ' Cancel prints nothing.
+        Assert.Equal({"DigiV00206D"}, Print(file, Sub(d) d.Rad24H.Checked = True, False))
+    End Sub
+
+    <Fact>
+    Public Sub ReportPagesCoverTheRecordInSlotsOfTheSpan()
+        Dim calc As New DigiV99999
+        Assert.Equal(1, calc.pageCoutByTimeType(#12/14/2026#, #12/14/2026 11:59:59 PM#, 24))
+        Assert.Equal(3, calc.pageCoutByTimeType(#12/14/2026#, #12/14/2026 11:59:59 PM#, 8))
+        Assert.Equal(6, calc.pageCoutByTimeType(#12/14/2026#, #12/15/2026 11:59:59 PM#, 8))
+        Assert.Equal(360, calc.pageCoutByTimeType(#12/14/2026#, #12/14/2026 11:59:59 PM#, 0))
+        Assert.Equal(2, calc.pageCoutByTimeType(#12/14/2026 7:44:00 AM#, #12/14/2026 7:51:59 AM#, 0))
+
+        ' The slots that hold the record's start and end: 08:00:00 to 08:12:07.
+        StartAsMain(profile)
+        View(Function(v) {""}, ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10)))
+        Dim first As Date, last As Date
+        Cls().SubGetPrintDate(first, last, 8)
+        Assert.Equal({#12/14/2026 8:00:00 AM#, #12/14/2026 3:59:59 PM#}, {first, last})
+        Cls().SubGetPrintDate(first, last, 0)
+        Assert.Equal({#12/14/2026 8:00:00 AM#, #12/14/2026 8:15:59 AM#}, {first, last})
+    End Sub
 End Class
