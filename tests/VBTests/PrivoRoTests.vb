@@ -226,4 +226,83 @@ Public Class PrivoRoTests
         Cls().SubGetPrintDate(first, last, 0)
         Assert.Equal({#12/14/2026 8:00:00 AM#, #12/14/2026 8:15:59 AM#}, {first, last})
     End Sub
+
+    <Fact>
+    Public Sub CardInitialisationWritesTheCrewOnTheCardOrFindsNoReader()
+        Dim card As String = Path.Combine(profile, "card")
+        Directory.CreateDirectory(card)
+        ' Without a card folder the reader is not found (9000): no message, nothing written.
+        StartAsMain(profile)
+        Using form As New DigiV01300F
+            form.Show()
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdInit.PerformClick()
+                Assert.Equal({"MessageBoxForm"}, closer.Closed)
+            End Using
+        End Using
+        Assert.False(File.Exists(Path.Combine(card, "CARD.INI")))
+
+        ' The card folder plays the card: the chosen crew, the 24-hour flag, no force.
+        Dim ini As String = File.ReadAllText(IniPath(profile)).Replace("CardFolder=", "CardFolder=" & card)
+        File.WriteAllText(IniPath(profile), ini)
+        StartAsMain(profile)
+        Using form As New DigiV01300F
+            form.Show()
+            form.cmbCrew.SelectedValue = 3
+            form.chk24h.Checked = True
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdInit.PerformClick()
+                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+            End Using
+        End Using
+        Dim written As String = File.ReadAllText(Path.Combine(card, "CARD.INI"))
+        Assert.Contains("DriverCode=3", written)
+        Assert.Contains("Record24H=1", written)
+        Assert.Contains("ForceInit=0", written)
+    End Sub
+
+    <Fact>
+    Public Sub BackupCopiesTheDataFolderAndTheSettings()
+        StartAsMain(profile)
+        Dim target As String = Path.Combine(profile, "backup")
+        Dim dated As String = Path.Combine(target, Date.Now.ToString("yyyyMMdd"))
+        Using form As New DigiV01810F
+            form.Show()
+            Assert.Equal("", form.txtBuckUp.Text)
+
+            ' A new folder: created on Yes (18001), copied, done (18004); the folder is stored.
+            form.txtBuckUp.Text = target
+            form.chkDateFolder.Checked = True
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdBuckUp.PerformClick()
+                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+            End Using
+            Assert.True(File.Exists(Path.Combine(dated, "CrewMaster.csv")))
+            Assert.True(File.Exists(Path.Combine(dated, "C1DigiUserSoft.ini")))
+            Assert.Contains("BackUp=" & target, File.ReadAllText(IniPath(profile)))
+
+            ' The dated folder exists: overwrite asked (18002), then done.
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdBuckUp.PerformClick()
+                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+            End Using
+
+            ' A path over 190 characters is refused (18003) and nothing is copied.
+            form.txtBuckUp.Text = Path.Combine(profile, New String("x"c, 191))
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdBuckUp.PerformClick()
+                Assert.Equal({"MessageBoxForm"}, closer.Closed)
+            End Using
+            Assert.False(Directory.Exists(form.txtBuckUp.Text))
+
+            ' No data folder: 18005.
+            Directory.Delete(DataFolder(profile), True)
+            form.txtBuckUp.Text = target
+            form.chkDateFolder.Checked = False
+            Using closer As New ModalCloser(Nothing, form, accept:=True)
+                form.cmdBuckUp.PerformClick()
+                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+            End Using
+        End Using
+    End Sub
 End Class
