@@ -305,4 +305,48 @@ Public Class PrivoRoTests
             End Using
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SettingsMastersAndMessagesAreReadAsTheProgramReadsThem()
+        StartAsMain(profile)
+        Dim errMsg As String = ""
+        Assert.Equal("運行管理者", Cls().grGeneral.StrLeftStamp)
+        Assert.Equal(400, Cls().grSetting.IntSavePeriod)
+        Assert.Equal("CrewMaster.csv", Cls().grFileName.StrCrewMasterFile)
+        Assert.Equal({"山田 太郎", "佐藤 花子", "鈴木 一郎"}, Cls().gdtCrew.Cast(Of Crew.CrewMasterTblRow)().Select(Function(r) r.JyoumuinNm))
+
+        ' Only the first %NAME% is expanded.
+        Dim p As String = "%ALLUSERSPROFILE%\a\%HOME%"
+        Assert.True(Cls().FncGetenvironment(p))
+        Assert.Equal(profile & "\a\%HOME%", p)
+
+        ' Lines go into the table by position; a line with too many fields ends the reading with
+        ' the error message.
+        Dim table As New Crew.CrewMasterTblDataTable
+        Using closer As New ModalCloser(Nothing)
+            Using reader As New StreamReader(New MemoryStream(Text.Encoding.UTF8.GetBytes("7,甲,コウ,本社,0," & vbLf & "8,乙,オツ,本社,0,,9,9" & vbLf & "9,丙,ヘイ,本社,0,")))
+                Cls().FncStreamReaderTo(reader, table)
+            End Using
+            Assert.Equal({"MessageBoxForm"}, closer.Closed)
+        End Using
+        Assert.Equal({"甲"}, table.Cast(Of Crew.CrewMasterTblRow)().Select(Function(r) r.JyoumuinNm))
+
+        ' The crew list: sorted by the kana name, a blank entry first unless pSpaceFlg.
+        Using box As New ComboBox
+            Cls().FncCboSet(box, "CrewMasterFile", False, errMsg)
+            Dim listed As MyList() = CType(box.DataSource, ArrayList).Cast(Of MyList)().ToArray()
+            Assert.Equal({"", "佐藤 花子", "鈴木 一郎", "山田 太郎"}, listed.Select(Function(i) i.Name))
+            Assert.Equal(2, listed(1).ItemData)
+        End Using
+
+        ' A message's type and buttons come from its text: "Q,3" asks Yes/No; the answer is returned.
+        Using closer As New ModalCloser(Nothing, accept:=True)
+            Assert.Equal(CInt(MsgBoxResult.Yes), Cls().FncReadErrMsg("18001", errMsg))
+            ' A library code with no text, or one not to show, lets the caller go on (True)
+            ' without a message; a shown one stops it (False).
+            Assert.True(Cls().FncDLLErr(3501))
+            Assert.False(Cls().FncDLLErr(3001))
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+        End Using
+    End Sub
 End Class
