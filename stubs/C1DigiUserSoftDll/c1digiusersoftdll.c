@@ -113,6 +113,15 @@ static void format_time(char *out, size_t size, int seconds)
     strftime(out, size, "%Y/%m/%d %H:%M:%S", &tm);
 }
 
+/* Now, as seconds from 1970 in local time, the library's time base. */
+static int now_local(void)
+{
+    time_t now = time(NULL);
+    struct tm tm;
+    localtime_r(&now, &tm);
+    return (int)(days_from_civil(tm.tm_year + 1900, tm.tm_mon + 1, tm.tm_mday) * 86400 + tm.tm_hour * 3600 + tm.tm_min * 60 + tm.tm_sec);
+}
+
 static const char *get(DataFile *f, const char *key)
 {
     int i;
@@ -286,7 +295,7 @@ int DTSA_CardInit(int iRWNumber, int iSlot, int iDriverCode, int i24HDataRec, in
     if (!opened) return 9020;
     if (!card_folder[0] || stat(card_folder, &st) != 0 || !S_ISDIR(st.st_mode)) return 9000;
     snprintf(card, sizeof card, "%s/CARD.INI", card_folder);
-    format_time(when, sizeof when, (int)time(NULL));
+    format_time(when, sizeof when, now_local());
     snprintf(code, sizeof code, "%d", iDriverCode);
     snprintf(h24, sizeof h24, "%d", i24HDataRec);
     snprintf(force, sizeof force, "%d", iForceInit);
@@ -303,9 +312,6 @@ int DTSA_DataRead(const char *pszReadDataPath, int *plSaveFileNum, char *pszData
     DataFile f;
     char dir[PATH_SIZE], path[PATH_SIZE + 64], prefix[32], when[32];
     int rc, number = 0, day;
-    long local;
-    struct tm tm;
-    time_t now = time(NULL);
     *plSaveFileNum = 0;
     saved_count = 0;
     if (!opened) return 9020;
@@ -320,9 +326,7 @@ int DTSA_DataRead(const char *pszReadDataPath, int *plSaveFileNum, char *pszData
         snprintf(path, sizeof path, "%s/%s%03d.bin", dir, prefix, ++number);
         if (stat(path, &st) != 0) break;
     }
-    localtime_r(&now, &tm);
-    local = days_from_civil(tm.tm_year + 1900, tm.tm_mon + 1, tm.tm_mday) * 86400 + tm.tm_hour * 3600 + tm.tm_min * 60 + tm.tm_sec;
-    format_time(when, sizeof when, (int)local);
+    format_time(when, sizeof when, now_local());
     set(&f, "ReadTime", when);
     rc = save(path, &f);
     release(&f);
