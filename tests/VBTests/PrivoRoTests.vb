@@ -209,6 +209,14 @@ Public Class PrivoRoTests
     End Sub
 
     <Fact>
+    Public Sub TimesAndDistancesAreFormattedForTheViewAndTheReport()
+        Dim calc As New DigiV99999
+        Assert.Equal({"25", "25:01", "25:01:01", "", ""}, {2, 4, 6, 3, 5}.Select(Function(flag) calc.FncChangeTime(90061, flag)))
+        Assert.Equal(12.3, calc.FncChangeKyori(12345), 9)
+        Assert.Equal(12345000.0, calc.FncChangeKyori(12345, 1), 9)
+    End Sub
+
+    <Fact>
     Public Sub ReportPagesCoverTheRecordInSlotsOfTheSpan()
         Dim calc As New DigiV99999
         Assert.Equal(1, calc.pageCoutByTimeType(#12/14/2026#, #12/14/2026 11:59:59 PM#, 24))
