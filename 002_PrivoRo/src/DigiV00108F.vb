@@ -8,15 +8,13 @@ Public Class DigiV00108F
     Private Sub DigiV00108F_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strErrMsg As String = ""
         Dim strFile As String
-        Dim strFileNm() As String
 
         Try
             Call CLS99999.FncFormCtlMuteSet(Me, strErrMsg)
 
             ' 保存ファイル名: <データフォルダ>\Data\Public\RecData\yyyyMMdd\乗務員_車両_枝番....bin
             For Each strFile In CLS99999.dtsFileList
-                strFileNm = Path.GetFileName(strFile).Split("_"c)
-                lstData.Items.Add(Format(FncFileYmd(strFile), "yyyy/MM/dd") & "  " & strFileNm(0) & "  " & strFileNm(1) & "  " & Strings.Left(strFileNm(2), 3))
+                lstData.Items.Add(FncListText(strFile))
             Next
             If lstData.Items.Count > 0 Then lstData.SelectedIndex = 0
 
@@ -30,10 +28,12 @@ Public Class DigiV00108F
         Dim strFile As String
         Dim strFileNm() As String
         Dim strYmd As String
+        Dim intIndex As Integer
 
         Try
             If lstData.SelectedIndex < 0 Then Exit Sub
-            strFile = CLS99999.dtsFileList(lstData.SelectedIndex)
+            intIndex = lstData.SelectedIndex
+            strFile = CLS99999.dtsFileList(intIndex)
             strFileNm = Path.GetFileName(strFile).Split("_"c)
             strYmd = Format(FncFileYmd(strFile), "yyyy/MM/dd")
 
@@ -49,10 +49,20 @@ Public Class DigiV00108F
                 frmView.ShowDialog()
             End Using
 
+            ' 名前の保存でデータが改名されていれば、一覧も改名後のデータを指す
+            CLS99999.dtsFileList(intIndex) = CLS99999.grSEARCH_FILE(0).strFilePath
+            lstData.Items(intIndex) = FncListText(CLS99999.dtsFileList(intIndex))
+
         Catch ex As Exception
             Call CLS99999.FncRebootErrMsg("DigiV00108F.cmdShow_Click", Err.Description)
         End Try
     End Sub
+
+    ''' <summary>一覧の１行: 日付  乗務員  車両  枝番</summary>
+    Private Function FncListText(ByVal pFile As String) As String
+        Dim strFileNm() As String = Path.GetFileName(pFile).Split("_"c)
+        Return Format(FncFileYmd(pFile), "yyyy/MM/dd") & "  " & strFileNm(0) & "  " & strFileNm(1) & "  " & Strings.Left(strFileNm(2), 3)
+    End Function
 
     ''' <summary>保存先の日付フォルダ(yyyyMMdd)の日付</summary>
     Private Function FncFileYmd(ByVal pFile As String) As Date

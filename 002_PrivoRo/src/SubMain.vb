@@ -30,10 +30,11 @@ Module SubMain
         End If
 
         Application.EnableVisualStyles()
+        ' 画面はダイアログ: 戻る(CancelButton)で閉じる
         If strCmdLine.Length > 0 AndAlso strCmdLine(0) = PG_FormID_DigiV01300F Then
-            Application.Run(New DigiV01300F)
+            Call New DigiV01300F().ShowDialog()
         Else
-            Application.Run(New DigiV01810F)
+            Call New DigiV01810F().ShowDialog()
         End If
 
         DigiV99999.DTSA_Close(0)

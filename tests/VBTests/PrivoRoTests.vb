@@ -9,15 +9,25 @@ Public Class PrivoRoTests
         Return SubMain.CLS99999
     End Function
 
-    ' Runs Sub Main; while its first form is open, reads it, then closes every window.
+    ' Runs Sub Main; while its first form is open, reads it and presses 戻る, which ends Sub Main.
     Private Shared Function RunMain(ByVal args() As String, ByVal read As Func(Of Form, String)) As String
         Dim shown As String = Nothing
-        Using New ModalCloser(
+        Dim closer As ModalCloser = Nothing
+        closer = New ModalCloser(
             Sub()
-                If shown Is Nothing AndAlso Application.OpenForms.Count > 0 Then shown = read(Application.OpenForms(0))
+                If Application.OpenForms.Count = 0 Then Exit Sub
+                Dim f As Form = Application.OpenForms(0)
+                If shown IsNot Nothing Then
+                    shown &= " still open"
+                    f.Close()
+                    Exit Sub
+                End If
+                shown = read(f)
+                closer.Answered.Add(f)
+                f.BeginInvoke(New Action(AddressOf CType(f.CancelButton, Button).PerformClick))
             End Sub)
-            SubMain.Main(args)
-        End Using
+        SubMain.Main(args)
+        closer.Dispose()
         Return shown
     End Function
 
@@ -133,7 +143,7 @@ Public Class PrivoRoTests
     <Fact>
     Public Sub EditedNamesAreSavedIntoTheRecord()
         StartAsMain(profile)
-        Dim files As String() = ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))
+        Dim imported As String = ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))(0)
 
         ' A new driver and area, registered: the record is written and named for the new driver.
         View(Function(v)
@@ -141,9 +151,11 @@ Public Class PrivoRoTests
                  v.TxtArea2_Degi.Text = "横浜"
                  v.CmdRun_Degi.PerformClick()
                  Return {v.CmdRun_Degi.Enabled.ToString()}
-             End Function, files)
-        Dim renamed As String = files(0).Replace("00000001_00000045", "00000002_00000045")
-        Assert.False(File.Exists(files(0)))
+             End Function, imported)
+        ' The list holds the renamed record.
+        Dim renamed As String = Cls().dtsFileList(0)
+        Assert.EndsWith("00000002_00000045_001.bin", renamed)
+        Assert.False(File.Exists(imported))
         Assert.Equal({"佐藤 花子", "横浜"}, View(Function(v) {v.CmbCrew_Degi.Text, v.TxtArea2_Degi.Text}, renamed))
 
         ' Closing with unsaved edits asks first; Yes saves them.
