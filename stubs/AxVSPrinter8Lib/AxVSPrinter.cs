@@ -178,13 +178,22 @@ namespace AxVSPrinter8Lib
                 : TextAlign == TextAlignSettings.taRightMiddle ? StringAlignment.Far : StringAlignment.Near;
             format.FormatFlags |= StringFormatFlags.NoClip;
             if (!wordWrap) format.FormatFlags |= StringFormatFlags.NoWrap;
-            FontStyle style = (FontBold ? FontStyle.Bold : FontStyle.Regular) | (FontUnderline ? FontStyle.Underline : FontStyle.Regular);
+            FontStyle style = FontBold ? FontStyle.Bold : FontStyle.Regular;
             var font = new Font(FontName, FontSize * 20f, style, GraphicsUnit.Pixel);   // points in twips
             var box = new RectangleF((float)left, (float)top, (float)width, (float)height);
+            bool underline = FontUnderline;
             Add(g =>
             {
                 if (shade) g.FillRectangle(Brushes.LightGray, box);
                 g.DrawString(text, font, Brushes.Black, box, format);
+                if (!underline) return;
+                // A thin line under the text: GDI+ paints a font's own underline at twips scale as a block.
+                SizeF size = g.MeasureString(text, font, box.Size, format);
+                float x = format.Alignment == StringAlignment.Near ? box.X
+                    : format.Alignment == StringAlignment.Center ? box.X + (box.Width - size.Width) / 2 : box.Right - size.Width;
+                float y = box.Y + (box.Height + size.Height) / 2;   // the foot of the text's line
+                using (var pen = new Pen(Color.Black, font.Size / 16))
+                    g.DrawLine(pen, x, y, x + size.Width, y);
             });
         }
 

@@ -453,6 +453,11 @@ int DTSA_ExpandDataRead(int lSerNum, int lScope, EXPDATREAD_TBL *p)
         if (s->engine > p->lEng_Max) p->lEng_Max = s->engine;
         p->lEndDistance = s->distance;
     }
+    /* No sample in the range: the odometer holds the last reading before it, the first one
+     * before the record starts. */
+    for (i = 0; !found && i < expanded.count; i++)
+        if (i == 0 || serial_of(&expanded.samples[i]) < from)
+            p->lStartDistance = p->lEndDistance = expanded.samples[i].distance;
     return found ? 0 : 3501;
 }
 
