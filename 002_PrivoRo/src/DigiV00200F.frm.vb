@@ -757,7 +757,7 @@ Partial Public Class DigiV00200F
                     lblGuideTimeMax.Text = Format(CLng((GPosSec - 1) + (intPointSec \ 2)) \ 3600, "00") & ":" & Format(CLng(((GPosSec - 1) + (intPointSec \ 2)) Mod 3600) \ 60, "00")
                 End If
 
-                If dtmWork2.AddSeconds(CLS99999.grEXPDATAINFO_TIME_TBL.lStart \ (intPointSec \ 2) * (intPointSec \ 2)) <= dtmWork And dtmWork2.AddSeconds(CLS99999.grEXPDATAINFO_TIME_TBL.lEnd) >= dtmWork Then
+                If dtmWork2.AddSeconds((CLS99999.grEXPDATAINFO_TIME_TBL.lStart \ (intPointSec \ 2)) * (intPointSec \ 2)) <= dtmWork And dtmWork2.AddSeconds(CLS99999.grEXPDATAINFO_TIME_TBL.lEnd) >= dtmWork Then
                     ' When the second message load returns nothing, the value labels keep
                     ' their previous text.
                     If tstSTATICS_INFO Is Nothing Then

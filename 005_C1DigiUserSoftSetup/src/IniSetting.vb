@@ -63,7 +63,7 @@ Partial Public Class IniSetting
         Dim intRet As Integer = 1
         Dim iLoop As Integer
 
-        If txtDataFolder.Text.Trim <> "" Then strRoot = System.IO.Path.GetPathRoot(txtDataFolder.Text)
+        If txtDataFolder.Text.Trim <> "" Then strRoot = System.IO.Path.GetPathRoot(Environment.ExpandEnvironmentVariables(txtDataFolder.Text))
 
         ' The data folder itself may not exist yet; its drive must.
         If strRoot = "" OrElse Not System.IO.Directory.Exists(strRoot) Then

@@ -134,10 +134,11 @@ Public Class PrivoRoTests
     <Fact>
     Public Sub ARecordOverMidnightOffersBothDays()
         StartAsMain(profile)
-        Dim shown As String() = View(Function(v) v.CmbDateSelect_Degi.Items.Cast(Of Object)().Select(Function(o) o.ToString()).ToArray(),
+        Dim shown As String() = View(Function(v) v.CmbDateSelect_Degi.Items.Cast(Of Object)().Select(Function(o) o.ToString()).Append(v.lblGuideDistMin.Text).ToArray(),
                                      ImportTrips(TripFile(#12/14/2026 11:55:00 PM#, 2, 46, "佐藤 花子", 10)))
 
-        Assert.Equal({"2026/12/14", "2026/12/15"}, shown)
+        ' The guide starts at 12:00 on the first day, before the record: no values.
+        Assert.Equal({"2026/12/14", "2026/12/15", "---"}, shown)
     End Sub
 
     <Fact>

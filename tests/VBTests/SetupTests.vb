@@ -97,39 +97,42 @@ Public Class SetupTests
         Dim dir As String = NewFolder()
         gstrIniFilePath = Path.Combine(dir, "DigiUserSoft.ini")
         File.WriteAllText(gstrIniFilePath, IniText(""))
-        Dim form As New IniSetting
-        form.Show()
+        Using form As New IniSetting
+            form.Show()
 
-        ' An empty data folder has no drive: the message shows and nothing is written.
-        form.txtDataFolder.Text = ""
-        Using closer As New ModalCloser(Nothing, form)
-            form.btnSetting.PerformClick()
-            Assert.Equal(1, closer.Closed.Count)
-        End Using
-        Assert.True(form.Visible)
-        Assert.Equal(IniText(""), File.ReadAllText(gstrIniFilePath))
+            ' An empty data folder has no drive: the message shows and nothing is written.
+            form.txtDataFolder.Text = ""
+            Using closer As New ModalCloser(Nothing, form)
+                form.btnSetting.PerformClick()
+                Assert.Equal(1, closer.Closed.Count)
+            End Using
+            Assert.True(form.Visible)
+            Assert.Equal(IniText(""), File.ReadAllText(gstrIniFilePath))
 
-        ' A file that cannot be written: the write error shows and the dialog stays.
-        form.txtDataFolder.Text = dir & "/C1DigiUserSoftData"
-        gstrIniFilePath = Path.Combine(dir, "missing", "DigiUserSoft.ini")
-        Using closer As New ModalCloser(Nothing, form)
-            form.btnSetting.PerformClick()
-            Assert.Equal(1, closer.Closed.Count)
-        End Using
-        Assert.True(form.Visible)
+            ' A file that cannot be written: the write error shows and the dialog stays.
+            form.txtDataFolder.Text = dir & "/C1DigiUserSoftData"
+            gstrIniFilePath = Path.Combine(dir, "missing", "DigiUserSoft.ini")
+            Using closer As New ModalCloser(Nothing, form)
+                form.btnSetting.PerformClick()
+                Assert.Equal(1, closer.Closed.Count)
+            End Using
+            Assert.True(form.Visible)
 
-        ' Saved: every key written, the end message, the dialog closes.
-        gstrIniFilePath = Path.Combine(dir, "DigiUserSoft.ini")
-        form.txtRightStamp.Text = "課長"
-        Using closer As New ModalCloser(Nothing, form)
-            form.btnSetting.PerformClick()
-            Assert.Equal(1, closer.Closed.Count)
+            ' Saved: every key written as typed (a %NAME% folder too), the end message, the dialog closes.
+            gstrIniFilePath = Path.Combine(dir, "DigiUserSoft.ini")
+            Environment.SetEnvironmentVariable("SETUPTESTS_DIR", dir)
+            form.txtDataFolder.Text = "%SETUPTESTS_DIR%\C1DigiUserSoftData"
+            form.txtRightStamp.Text = "課長"
+            Using closer As New ModalCloser(Nothing, form)
+                form.btnSetting.PerformClick()
+                Assert.Equal(1, closer.Closed.Count)
+            End Using
+            Assert.False(form.Visible)
+            Dim saved As String = File.ReadAllText(gstrIniFilePath)
+            Assert.Contains("DataFolder=%SETUPTESTS_DIR%\C1DigiUserSoftData", saved)
+            Assert.Contains("FilePath=%SETUPTESTS_DIR%\C1DigiUserSoftData", saved)
+            Assert.Contains("LeftStamp=運行管理者", saved)
+            Assert.Contains("RightStamp=課長", saved)
         End Using
-        Assert.False(form.Visible)
-        Dim saved As String = File.ReadAllText(gstrIniFilePath)
-        Assert.Contains("DataFolder=" & dir & "/C1DigiUserSoftData", saved)
-        Assert.Contains("FilePath=" & dir & "/C1DigiUserSoftData", saved)
-        Assert.Contains("LeftStamp=運行管理者", saved)
-        Assert.Contains("RightStamp=課長", saved)
     End Sub
 End Class
