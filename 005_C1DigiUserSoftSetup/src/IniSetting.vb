@@ -17,26 +17,27 @@ Partial Public Class IniSetting
 
     Private Sub btnDataFolderRef_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDataFolderRef.Click
 
-        Dim myBrowseFolder As New FolderBrowserDialog
-        Dim myDataPath As String = ""
+        Using myBrowseFolder As New FolderBrowserDialog
+            Dim myDataPath As String = ""
 
-        myBrowseFolder.Description = strMsgIniSetting(0, 1)
-        myBrowseFolder.RootFolder = System.Environment.SpecialFolder.MyComputer
-        myBrowseFolder.ShowNewFolderButton = True
+            myBrowseFolder.Description = strMsgIniSetting(0, 1)
+            myBrowseFolder.RootFolder = System.Environment.SpecialFolder.MyComputer
+            myBrowseFolder.ShowNewFolderButton = True
 
-        If myBrowseFolder.ShowDialog() = DialogResult.OK Then
-            myDataPath = myBrowseFolder.SelectedPath
-            ' Appended only when absent, so picking the data folder itself is not nested:
-            ' "D:\Work" becomes "D:\Work\C1DigiUserSoftData".
-            If Not myDataPath.EndsWith("\C1DigiUserSoftData") Then
-                myDataPath = myDataPath & "\C1DigiUserSoftData"
+            If myBrowseFolder.ShowDialog() = DialogResult.OK Then
+                myDataPath = myBrowseFolder.SelectedPath
+                ' Appended only when absent, so picking the data folder itself is not nested:
+                ' "D:\Work" becomes "D:\Work\C1DigiUserSoftData".
+                If Not myDataPath.EndsWith("\C1DigiUserSoftData") Then
+                    myDataPath = myDataPath & "\C1DigiUserSoftData"
+                End If
+
+                txtDataFolder.Text = myDataPath.Replace("\\", "\")
+                txtDataFolder.Select(txtDataFolder.Text.Length, 0)
+            Else
+                Exit Sub
             End If
-
-            txtDataFolder.Text = myDataPath.Replace("\\", "\")
-            txtDataFolder.Select(txtDataFolder.Text.Length, 0)
-        Else
-            Exit Sub
-        End If
+        End Using
 
     End Sub
 

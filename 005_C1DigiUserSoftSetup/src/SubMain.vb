@@ -29,7 +29,7 @@ Module SubMain
                 Case 1
                     If System.IO.Directory.Exists(argString) Then
                         gstrIniFilePath = argString & "\DigiUserSoft.ini"
-                        Replace(gstrIniFilePath, "\\", "\")
+                        gstrIniFilePath = Replace(gstrIniFilePath, "\\", "\")
                         If Not System.IO.File.Exists(gstrIniFilePath) Then
                             gstrIniFilePath = ""
                         End If
@@ -70,7 +70,7 @@ Module SubMain
 
         myBrowseFolder.Description = strMsgSubMain(2, 1)
         myBrowseFolder.RootFolder = System.Environment.SpecialFolder.MyComputer
-        myBrowseFolder.SelectedPath = CStr(38)
+        myBrowseFolder.SelectedPath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles)
         myBrowseFolder.ShowNewFolderButton = False
 
         Do
