@@ -715,11 +715,33 @@ namespace VSReport8Lib
         }
 
         /// <summary>
-        /// Only suppresses finalization. Sinks still in the list stay advised until their handlers
-        /// are removed.
+        /// Unadvises the sinks still in the list and releases the connection point, as the last
+        /// remove does, then suppresses finalization.
         /// </summary>
         public void Dispose()
         {
+            System.Threading.Monitor.Enter(this);
+
+            try
+            {
+                if (m_ConnectionPoint != null)
+                {
+                    foreach (_IVSReportEvents_SinkHelper sinkHelper in m_aEventSinkHelpers)
+                    {
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                    }
+
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+
             GC.SuppressFinalize(this);
         }
     }
