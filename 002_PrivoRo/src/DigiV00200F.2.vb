@@ -27,7 +27,8 @@ Partial Public Class DigiV00200F
 			If CmdRun_Degi.Enabled Then
 				intRET = CLS99999.FncReadErrMsg("00001", strMsgCode)
 				' FncReadErrMsg returns a MsgBoxResult here. No closes without saving, Cancel
-				' keeps the form open, and Yes saves before closing.
+				' keeps the form open, and Yes saves before closing; edits the check refuses keep it
+				' open too.
 				Select Case intRET
 					Case MsgBoxResult.No
 						Exit Sub
@@ -41,7 +42,7 @@ Partial Public Class DigiV00200F
 				End Select
 
 				'デジ日報データのカナを修正した時　DBの値を更新する
-				If FncDejiChk() = False Then Exit Sub
+				If FncDejiChk() = False Then e.Cancel = True : Exit Sub
 				SubDegiUp()
 
 			End If

@@ -233,10 +233,11 @@ Partial Public Class DigiV00200F
     '------------------------------------------------------------------------------
     Private Sub HsbGuideLine_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HsbGuideLine.ValueChanged, HsbGurafu.ValueChanged
 
-        ' Handles both scroll bars. The mark moves to GintStartX plus the guide-line value,
-        ' and the graph is redrawn from the current HsbGurafu position (hour, minute or 0, by
+        ' Handles both scroll bars. The guide-line bar moves the mark to GintStartX plus its
+        ' value; the graph bar keeps the mark where it is, such as where a scale switch placed
+        ' it. The graph is redrawn from the current HsbGurafu position (hour, minute or 0, by
         ' scale).
-        GPositionX = GintStartX + HsbGuideLine.Value
+        If sender Is HsbGuideLine Then GPositionX = GintStartX + HsbGuideLine.Value
 
         ' グラフ再表示
         Call SubDegiGrafuShow(HsbGurafu.Value)

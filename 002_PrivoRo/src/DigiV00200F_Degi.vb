@@ -141,8 +141,8 @@ Partial Public Class DigiV00200F
                 ' Fix truncates toward zero, so 12345 m gives 12.
                 RtnDbl = Fix(pMeter / 1000)    '1000m以下は切捨て
             Else
-                ' No rounding is applied, so 12345 m gives about 12.345.
-                RtnDbl = pMeter / 100     '100m単位にする
+                ' Fix truncates to 100 m, so 12345 m gives 12.3.
+                RtnDbl = Fix(pMeter / 100)     '100m単位にする
                 RtnDbl = RtnDbl * 0.1
             End If
 
@@ -264,10 +264,10 @@ Partial Public Class DigiV00200F
 
                         '2016/03/31 同一ファイルが複数登録できないように修正
                         TmpArray = strFileName.Split("_")      'ファイル名を区切る
-                        ' And evaluates both sides. A name with no underscore has no TmpArray(1),
-                        ' so it raises an exception and the handler ends the update.
+                        ' AndAlso reads TmpArray(1) only when the crew field matched, so a name
+                        ' with no underscore is passed over.
                         If TmpArray(0) = CmbCrew_Degi.SelectedValue.ToString.PadLeft(8, "0") _
-                        And TmpArray(1) = CLS99999.gdtBasic(0).CarCode.ToString.PadLeft(8, "0") Then
+                        AndAlso TmpArray(1) = CLS99999.gdtBasic(0).CarCode.ToString.PadLeft(8, "0") Then
                             'ファイル名の最小にする為
                             If intTurn <= Val(TmpArray(2)) Then
                                 intTurn = Val(TmpArray(2)) + 1

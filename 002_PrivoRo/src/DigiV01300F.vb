@@ -137,7 +137,7 @@ Public Class DigiV01300F
 
                     Exit Sub
 
-                Case NOCARD, CARDOUT, DIFFCARD, DATAEXIST, PRMERR, NORW, NOUSBRW2, NOINIT, MEMGETERR
+                Case NOCARD, CARDOUT, DIFFCARD, DATAEXIST, INIREADERR, PRMERR, NORW, NOUSBRW2, NOINIT, MEMGETERR
                     CLS99999.FncDLLErr(iRet)                            'エラーメッセージ（失敗）
                     Exit Sub
 

@@ -204,7 +204,7 @@ Public Class DigiV01810F
 
                 'エラーが発生する場合
 
-                If intRtn <> 0 Then
+                If intRtn <> 0 And intRtn <> 11 Then
                     '異常終了の場合（DLLエラー処理）
                     If CLS99999.FncDLLErr(intRtn) = True Then
 
@@ -216,7 +216,7 @@ Public Class DigiV01810F
                         For Each strFile In OpenFileDialog1.FileNames
                             If File.Exists(strFile) Then
                                 ' Source files are deleted only after the result dialog closes,
-                                ' and only when the last return code was 0.
+                                ' and only when the last return code was 0 or 11.
                                 File.Delete(strFile)
                             End If
                         Next

@@ -370,8 +370,8 @@ Partial Public Class DigiV99999
             If Not IsNothing(c_tR) Then
                 'データ読込
                 Call FncStreamReaderTo(c_tR, gdtCrew)
+                c_tR.Close()
             End If
-            c_tR.Close()
 
             '車両マスタ
             '入力ファイルのストリームリーダー作成
@@ -381,8 +381,8 @@ Partial Public Class DigiV99999
             If Not IsNothing(c_tR) Then
                 'データ読込
                 Call FncStreamReaderTo(c_tR, gdtCar)
+                c_tR.Close()
             End If
-            c_tR.Close()
 
             FncMasterRead = True
         Catch ex As Exception
@@ -413,8 +413,8 @@ Partial Public Class DigiV99999
         Dim m As Integer
         FncStreamReaderTo = True
 
-        ' The result is set True before the loop and the Catch leaves it unchanged. Rows added
-        ' before a failing line stay in the table, and later lines are not read.
+        ' The result is set True before the loop and the Catch sets it False. Rows added before
+        ' a failing line stay in the table, and later lines are not read.
         Try
             ' Peek returns -1 only at the end of the stream, so a last line without a line break
             ' is still read.
@@ -435,6 +435,7 @@ Partial Public Class DigiV99999
 
         Catch ex As Exception
 
+            FncStreamReaderTo = False
             FncRebootErrMsg("DigiV99999.FncStreamReaderTo", VB.Err.Description, "")
         End Try
     End Function

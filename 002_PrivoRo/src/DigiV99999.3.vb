@@ -611,7 +611,7 @@ Partial Public Class DigiV99999
             wStrMsgDat = FncIniApiStr(gcsMassage, pMsgCod, grPathName.StrLanguageFile, pErrMsg)
 
             'データを「,」で分解する
-            wStrMsgAre = Split(wStrMsgDat, ",")
+            wStrMsgAre = Split(wStrMsgDat, ",", 3)
             wStrMsgTyp = wStrMsgAre(0).ToString          'C,I,E,Q
             Select Case wStrMsgTyp
                 Case "C"
@@ -704,7 +704,7 @@ Partial Public Class DigiV99999
             MsgWork = MsgWork1 & pMsgArea & vbNewLine & MsgWork2 & pMsgMsg & vbNewLine & MsgWork3
             MsgBox(MsgWork, vbExclamation, FncIniApiStr(gcsMassage, gcsTitol, grPathName.StrLanguageFile, pErrMsg))
             'エラーログの出力
-            System.IO.File.AppendAllText(grPathName.StrFilePath.ToString & "\Data\Public\Temp\" & "Error.log", "発生日時　：" & Now.Date & vbNewLine & MsgWork, enc)
+            System.IO.File.AppendAllText(grPathName.StrFilePath.ToString & "\Data\Public\Temp\" & "Error.log", "発生日時　：" & Now & vbNewLine & MsgWork, enc)
 
         Catch ex As Exception
 

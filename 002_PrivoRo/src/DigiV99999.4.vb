@@ -94,6 +94,8 @@ Partial Public Class DigiV99999
 
                             'ファイル名を「_」毎に分解
                             strFileNm = Path.GetFileName(pFile).Split("_"c)
+                            ' A name with fewer than three '_' fields is no record and is passed over.
+                            If UBound(strFileNm) < 2 Then Continue For
 
                             '乗務員コードの検索
                             If pCrewCode <> "" Then
@@ -127,8 +129,7 @@ Partial Public Class DigiV99999
                             If pEdaNo <> "" Then
 
                                 ' Only the first three characters of the third '_' field are
-                                ' compared. A name with fewer than three '_' fields throws here,
-                                ' and the outer Catch ends the whole scan.
+                                ' compared.
                                 If pEdaNo = Left(strFileNm(2), 3) Then
                                     flgEda = True
                                 End If

@@ -488,7 +488,7 @@ Partial Public Class DigiV99999
                 ' The stored top speed is in tenths, so 852 prints as 85.2.
                 SubPrintNumeric(tbMaxSpeed.lMaxSpeed / 10, MapXD1, PgWidth, (MapXD2 - MapXD1) - 400, startpoint, objForm.VSPrinter, True, 1, , , LOutput(0))
                 SubPrtMuteSet(SFormKey, 235, 1, objForm.VSPrinter, LOutput, StrSub)
-                SubPrintString(LOutput(0), MapXD2 + gcTriasDaily, PgWidth, MapXD3 - MapXD0, startpoint, objForm.VSPrinter)
+                SubPrintString(LOutput(0), MapXD2 + gcTriasDaily, PgWidth, MapXD3 - MapXD2, startpoint, objForm.VSPrinter)
 
                 ' plRunTime is halved to get seconds and added to the 1970 base only to format it
                 ' as HH:mm:ss. For example, 7200 becomes 3600 s, printed as 01:00:00. A total of

@@ -288,6 +288,8 @@ Partial Public Class DigiV99999
 
                 Next iCnt
 
+                .PenStyle = PenStyleSettings.psSolid
+                .PenWidth = 10
                 .DrawLine(clngLeftVpos0 + wTimeDivison * 24, clngTopVpos0 - gcTriasDaily, clngLeftVpos0 + wTimeDivison * 24, clngTopVpos0)
 
 

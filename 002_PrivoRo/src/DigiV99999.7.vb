@@ -124,8 +124,8 @@ Partial Public Class DigiV99999
 
                 '終わり時刻を求めます
                 If dtSelectDay.Date < CLS99999.gdtBasic(0).RecEnd.Date Then
-                    ' The recording runs past this day, so the end is set past the last slot. This
-                    ' loop runs up to imEnd inclusive.
+                    ' The recording runs past this day, so the end is set past the last slot. The
+                    ' loop stops at imEnd - 1, the page's right edge.
                     imEnd = 481
                 Else
                     CX = CLS99999.gdtBasic(0).RecEnd.Hour * 60 * 60
@@ -167,7 +167,7 @@ Partial Public Class DigiV99999
                 '-----------------------------------------------------------------------------
                 With objForm.VSPrinter
                     .PenWidth = 15
-                    For i = imSta To imEnd
+                    For i = imSta To imEnd - 1
                         ' The same X is used for the speed band, the distance stroke and the
                         ' pressure band of this slot.
                         lngPixelX = intLStartPoint + cntNo * i 'データ表示位置計算
@@ -410,9 +410,9 @@ Partial Public Class DigiV99999
                     imSta = imSta \ 60
                 End If
 
-                ' The recording runs past this page, so the end is set past the last slot. This
-                ' loop stops at imEnd - 1.
-                If printStartPageDate.AddHours(8) < CLS99999.gdtBasic(0).RecEnd Then
+                ' The recording runs to or past this page's end, so the end is set past the last
+                ' slot. This loop stops at imEnd - 1.
+                If printStartPageDate.AddHours(8) <= CLS99999.gdtBasic(0).RecEnd Then
                     imEnd = 481
                 Else
 
@@ -925,7 +925,7 @@ Partial Public Class DigiV99999
                         .X2 = lngPixelX
 
                         ' This point is read one unit after imEnd, one unit long.
-                        iRetCD = DTSA_ExpandDataRead(imEnd + 1, 1, CLS99999.grEXPDATREAD_TBL)
+                        iRetCD = DTSA_ExpandDataRead(CInt(Index_sDate + imEnd + 1), 1, CLS99999.grEXPDATREAD_TBL)
                         If iRetCD = 0 Then
                             .PenColor = Color.DarkRed
 

@@ -522,6 +522,7 @@ Partial Public Class DigiV99999
                 ' entries are printed.
                 If lngRtnCode <> 0 Then
                     objForm.VSPrinter.KillDoc()
+                    objForm.Dispose()
                     Return M99_PRINT_ERR
                 End If
             Next lngI
@@ -541,6 +542,7 @@ Partial Public Class DigiV99999
             fncStartNippo = M99_SUCCESS
         Catch ex As Exception
             CLS99999.FncRebootErrMsg("DigiV99999.fncStartNippo", Err.Description)
+            If objForm IsNot Nothing Then objForm.Dispose()
             fncStartNippo = M99_PRINT_ERR
         End Try
 

@@ -116,19 +116,36 @@ Public Class PrivoRoTests
         Return shown
     End Function
 
+    ' A click on a time scale box, as the mouse gives it.
+    Private Shared Sub ClickBox(ByVal box As CheckBox)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub ViewShowsTheChosenRecord()
         StartAsMain(profile)
-        Dim shown As String() = View(Function(v) {v.CmbCrew_Degi.Text, v.LblCarNo_Degi.Text, v.LblRecStart_Degi.Text, v.LblRecTime_Degi.Text,
-                                                  v.LblDistanceInfo_Degi.Text, v.LblDriveTimeInfo_Degi.Text, v.LblMaxSpeedInfo_Degi.Text, v.TxtArea1_Degi.Text,
-                                                  String.Join(",", v.CmbDateSelect_Degi.Items.Cast(Of Object)())},
-                                     ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10)))
+        Dim files As String() = ImportTrips(TripFile(#12/14/2026 8:00:00 AM#, 1, 45, "山田 太郎", 10))
+        ' A stray file in the day folder is passed over.
+        File.WriteAllText(Path.Combine(Path.GetDirectoryName(files(0)), "notes.bin"), "")
+        Dim shown As String() = View(Function(v)
+                                         Dim read As String() = {v.CmbCrew_Degi.Text, v.LblCarNo_Degi.Text, v.LblRecStart_Degi.Text, v.LblRecTime_Degi.Text,
+                                                                 v.LblDistanceInfo_Degi.Text, v.LblDriveTimeInfo_Degi.Text, v.LblMaxSpeedInfo_Degi.Text, v.TxtArea1_Degi.Text,
+                                                                 String.Join(",", v.CmbDateSelect_Degi.Items.Cast(Of Object)())}
+                                         ' The guide at 08:03 on the whole day; the eight-hour scale keeps it there.
+                                         v.HsbGuideLine.Value = 161
+                                         ClickBox(v.ChkTimeSelect2_Degi)
+                                         Return read.Append(v.lblGuideTimeMin.Text).ToArray()
+                                     End Function, files)
 
-        Assert.Equal({"山田 太郎", "品川100あ45", "2026/12/14 08:00:00", "00:12:07"}, shown.Take(4))
-        Assert.Matches("^10\.0[0-9]*km$", shown(4))
-        Assert.Equal({"00:10:07", "60", "東京", "2026/12/14"}, shown.Skip(5))
+        Assert.Equal({"山田 太郎", "品川100あ45", "2026/12/14 08:00:00", "00:12:07", "10km"}, shown.Take(5))
+        Assert.Equal({"00:10:07", "60", "東京", "2026/12/14", "08:03"}, shown.Skip(5))
         Assert.Equal("1", Cls().gStrJyomuinCd.TrimStart("0"c))
         Assert.Equal("001", Cls().gStrEdaNo)
+        Dim errMsg As String = ""
+        Using closer As New ModalCloser(Nothing)
+            Assert.True(Cls().FncBinFileToDataTable("1", "45", "2026/12/14", "2026/12/14", "001", errMsg))
+            Assert.Empty(closer.Closed)
+        End Using
     End Sub
 
     <Fact>
@@ -165,6 +182,16 @@ Public Class PrivoRoTests
                  Return {v.CmdRun_Degi.Enabled.ToString()}
              End Function, renamed)
         Assert.Equal({"川崎"}, View(Function(v) {v.TxtArea3_Degi.Text}, renamed))
+
+        ' Yes with an area the check refuses (00004): the view stays open with the edits.
+        Using v As New DigiV00200F, closer As New ModalCloser(Nothing, v, accept:=True)
+            v.Show()
+            v.TxtArea3_Degi.Text = "川,崎"
+            v.Close()
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
+            Assert.True(v.Visible)
+            Assert.Equal("川,崎", v.TxtArea3_Degi.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -369,5 +396,15 @@ Public Class PrivoRoTests
             Assert.False(Cls().FncDLLErr(3001))
             Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
         End Using
+
+        ' Without the crew master the crew list stays empty and the car master is still read.
+        File.Delete(Path.Combine(DataFolder(profile), "CrewMaster.csv"))
+        Using closer As New ModalCloser(Nothing)
+            StartAsMain(profile)
+            Assert.True(Cls().FncMasterRead(errMsg))
+            Assert.Empty(closer.Closed)
+        End Using
+        Assert.Equal(0, Cls().gdtCrew.Rows.Count)
+        Assert.NotEqual(0, Cls().gdtCar.Rows.Count)
     End Sub
 End Class
