@@ -55,14 +55,15 @@ Partial Public Class DigiV00200F
                     ' スクロールバー初期化
                     HsbGurafu.Value = 0                             ' 位置を初期化する
                     ' One pixel is 180 s, so the 480 px width holds 86400 s, the whole day,
-                    ' and the scroll bar is hidden. Example: GPosSec 3600 gives Count1 20 and
-                    ' GPositionX 100. Beyond 86400 s nothing matches and GPositionX keeps its
-                    ' earlier value.
+                    ' and the scroll bar is hidden. The saved second is used, as the redraw that
+                    ' the Value change above raises has moved GPosSec. Example: 3600 gives Count1
+                    ' 20 and GPositionX 100. Beyond 86400 s nothing matches and GPositionX keeps
+                    ' its earlier value.
                     lngOneMemory = 180
                     ' スライダーバー 減算秒数
                     For Count1 = 0 To GintWith
                         lngStartMinute = lngOneMemory * Count1
-                        If GPosSec <= lngStartMinute Then ' GPositionX値に座標値を設定
+                        If lngPoint <= lngStartMinute Then ' GPositionX値に座標値を設定
                             GPositionX = Count1 + GintStartX
                             Exit For
                         End If

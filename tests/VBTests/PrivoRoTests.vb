@@ -131,14 +131,17 @@ Public Class PrivoRoTests
                                          Dim read As String() = {v.CmbCrew_Degi.Text, v.LblCarNo_Degi.Text, v.LblRecStart_Degi.Text, v.LblRecTime_Degi.Text,
                                                                  v.LblDistanceInfo_Degi.Text, v.LblDriveTimeInfo_Degi.Text, v.LblMaxSpeedInfo_Degi.Text, v.TxtArea1_Degi.Text,
                                                                  String.Join(",", v.CmbDateSelect_Degi.Items.Cast(Of Object)())}
-                                         ' The guide at 08:03 on the whole day; the eight-hour scale keeps it there.
+                                         ' The guide at 08:03 on the whole day; the eight-hour scale and the way
+                                         ' back keep it there.
                                          v.HsbGuideLine.Value = 161
                                          ClickBox(v.ChkTimeSelect2_Degi)
-                                         Return read.Append(v.lblGuideTimeMin.Text).ToArray()
+                                         Dim eightHours As String = v.lblGuideTimeMin.Text
+                                         ClickBox(v.ChkTimeSelect1_Degi)
+                                         Return read.Concat({eightHours, v.lblGuideTimeMin.Text}).ToArray()
                                      End Function, files)
 
         Assert.Equal({"山田 太郎", "品川100あ45", "2026/12/14 08:00:00", "00:12:07", "10km"}, shown.Take(5))
-        Assert.Equal({"00:10:07", "60", "東京", "2026/12/14", "08:03"}, shown.Skip(5))
+        Assert.Equal({"00:10:07", "60", "東京", "2026/12/14", "08:03", "08:03"}, shown.Skip(5))
         Assert.Equal("1", Cls().gStrJyomuinCd.TrimStart("0"c))
         Assert.Equal("001", Cls().gStrEdaNo)
         Dim errMsg As String = ""
