@@ -32,6 +32,15 @@ Friend Class ModalCloser
         timer.Start()
     End Sub
 
+    ' Presses the button while a closer keeps its form and answers what the press raises; the
+    ' type names of the answered forms.
+    Public Shared Function Press(ByVal button As Button, ByVal keep As Form, Optional ByVal accept As Boolean = False) As List(Of String)
+        Using closer As New ModalCloser(Nothing, keep, accept)
+            button.PerformClick()
+            Return closer.Closed
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Dispose()
     End Sub

@@ -286,10 +286,7 @@ Public Class PrivoRoTests
         StartAsMain(profile)
         Using form As New DigiV01300F
             form.Show()
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdInit.PerformClick()
-                Assert.Equal({"MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm"}, ModalCloser.Press(form.cmdInit, form, accept:=True))
         End Using
         Assert.False(File.Exists(Path.Combine(card, "CARD.INI")))
 
@@ -301,10 +298,7 @@ Public Class PrivoRoTests
             form.Show()
             form.cmbCrew.SelectedValue = 3
             form.chk24h.Checked = True
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdInit.PerformClick()
-                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, ModalCloser.Press(form.cmdInit, form, accept:=True))
         End Using
         Dim written As String = File.ReadAllText(Path.Combine(card, "CARD.INI"))
         Assert.Contains("DriverCode=3", written)
@@ -324,36 +318,24 @@ Public Class PrivoRoTests
             ' A new folder: created on Yes (18001), copied, done (18004); the folder is stored.
             form.txtBuckUp.Text = target
             form.chkDateFolder.Checked = True
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdBuckUp.PerformClick()
-                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, ModalCloser.Press(form.cmdBuckUp, form, accept:=True))
             Assert.True(File.Exists(Path.Combine(dated, "CrewMaster.csv")))
             Assert.True(File.Exists(Path.Combine(dated, "C1DigiUserSoft.ini")))
             Assert.Contains("BackUp=" & target, File.ReadAllText(IniPath(profile)))
 
             ' The dated folder exists: overwrite asked (18002), then done.
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdBuckUp.PerformClick()
-                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, ModalCloser.Press(form.cmdBuckUp, form, accept:=True))
 
             ' A path over 190 characters is refused (18003) and nothing is copied.
             form.txtBuckUp.Text = Path.Combine(profile, New String("x"c, 191))
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdBuckUp.PerformClick()
-                Assert.Equal({"MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm"}, ModalCloser.Press(form.cmdBuckUp, form, accept:=True))
             Assert.False(Directory.Exists(form.txtBuckUp.Text))
 
             ' No data folder: 18005.
             Directory.Delete(DataFolder(profile), True)
             form.txtBuckUp.Text = target
             form.chkDateFolder.Checked = False
-            Using closer As New ModalCloser(Nothing, form, accept:=True)
-                form.cmdBuckUp.PerformClick()
-                Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, closer.Closed)
-            End Using
+            Assert.Equal({"MessageBoxForm", "MessageBoxForm"}, ModalCloser.Press(form.cmdBuckUp, form, accept:=True))
         End Using
     End Sub
 

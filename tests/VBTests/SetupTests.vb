@@ -102,20 +102,14 @@ Public Class SetupTests
 
             ' An empty data folder has no drive: the message shows and nothing is written.
             form.txtDataFolder.Text = ""
-            Using closer As New ModalCloser(Nothing, form)
-                form.btnSetting.PerformClick()
-                Assert.Equal(1, closer.Closed.Count)
-            End Using
+            Assert.Equal(1, ModalCloser.Press(form.btnSetting, form).Count)
             Assert.True(form.Visible)
             Assert.Equal(IniText(""), File.ReadAllText(gstrIniFilePath))
 
             ' A file that cannot be written: the write error shows and the dialog stays.
             form.txtDataFolder.Text = dir & "/C1DigiUserSoftData"
             gstrIniFilePath = Path.Combine(dir, "missing", "DigiUserSoft.ini")
-            Using closer As New ModalCloser(Nothing, form)
-                form.btnSetting.PerformClick()
-                Assert.Equal(1, closer.Closed.Count)
-            End Using
+            Assert.Equal(1, ModalCloser.Press(form.btnSetting, form).Count)
             Assert.True(form.Visible)
 
             ' Saved: every key written as typed (a %NAME% folder too), the end message, the dialog closes.
@@ -123,10 +117,7 @@ Public Class SetupTests
             Environment.SetEnvironmentVariable("SETUPTESTS_DIR", dir)
             form.txtDataFolder.Text = "%SETUPTESTS_DIR%\C1DigiUserSoftData"
             form.txtRightStamp.Text = "課長"
-            Using closer As New ModalCloser(Nothing, form)
-                form.btnSetting.PerformClick()
-                Assert.Equal(1, closer.Closed.Count)
-            End Using
+            Assert.Equal(1, ModalCloser.Press(form.btnSetting, form).Count)
             Assert.False(form.Visible)
             Dim saved As String = File.ReadAllText(gstrIniFilePath)
             Assert.Contains("DataFolder=%SETUPTESTS_DIR%\C1DigiUserSoftData", saved)
