@@ -413,7 +413,7 @@ Partial Public Class DigiV00200F
                             .Y2 += 1
                         End If
 
-                        .Draw = DrawSettings.flexDrawLine
+                        .Draw = DrawSettings.doLine
                         .PenColor = System.Drawing.Color.DarkRed
 
                         ' After the first column with a nonzero start distance, zero start or end
@@ -543,7 +543,7 @@ Partial Public Class DigiV00200F
                             .Y2 += 1
                         End If
 
-                        .Draw = DrawSettings.flexDrawLine
+                        .Draw = DrawSettings.doLine
                         .PenColor = System.Drawing.Color.Blue
 
                         ' ●データの中に、20より大きい値が入っている(2)
@@ -577,7 +577,7 @@ Partial Public Class DigiV00200F
                             .Y2 += 1
                         End If
 
-                        .Draw = DrawSettings.flexDrawLine
+                        .Draw = DrawSettings.doLine
                     Else
                         CLS99999.FncDLLErr(RetDelphiCall)
                     End If
@@ -606,7 +606,7 @@ Partial Public Class DigiV00200F
                                 .PenColor = System.Drawing.Color.Blue
                                 .BrushColor = System.Drawing.Color.Blue
 
-                                .BrushStyle = BrushStyleSettings.flexBrushSolid
+                                .BrushStyle = BrushStyleSettings.bsSolid
                                 ' A filled triangle with its tip on the top-speed level and its
                                 ' base 7 px above.
                                 .Polygon = (.X1 - 5) & " " & (.Y1 - 7) & "," & .X1 & " " & .Y1 & "," & (.X1 + 5) & " " & (.Y1 - 7)
@@ -644,7 +644,7 @@ Partial Public Class DigiV00200F
                                 If iTtenGrafuXMax = 0 And iTtenGrafuYMax = 0 And iTtenGrafuXMin = 0 And iTtenGrafuYMin = 0 Then
 
                                     If j > iTokuStartPos Then
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                        .TextAlign = DrawTextAlignSettings.tadRight
 
                                         iTtenGrafuXMax = CInt(.X1 - 200)
                                         iTtenGrafuYMax = CInt(.Y1)
@@ -652,7 +652,7 @@ Partial Public Class DigiV00200F
                                         iTtenGrafuXMin = CInt(.X1)
                                         iTtenGrafuYMin = CInt(.Y1 + 10)
                                     Else
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                        .TextAlign = DrawTextAlignSettings.tadLeft
 
                                         iTtenGrafuXMax = CInt(.X1)
                                         iTtenGrafuYMax = CInt(.Y1)
@@ -662,7 +662,7 @@ Partial Public Class DigiV00200F
                                     End If
                                 Else
                                     If j > iTokuStartPos Then
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                        .TextAlign = DrawTextAlignSettings.tadRight
 
                                         TtenGrafuXMax = CInt(.X1 - 200)
                                         TtenGrafuYMax = CInt(.Y1)
@@ -670,7 +670,7 @@ Partial Public Class DigiV00200F
                                         TtenGrafuXMin = CInt(.X1)
                                         TtenGrafuYMin = CInt(.Y1 + 10)
                                     Else
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                        .TextAlign = DrawTextAlignSettings.tadLeft
 
                                         TtenGrafuXMax = CInt(.X1)
                                         TtenGrafuYMax = CInt(.Y1)
@@ -719,7 +719,7 @@ Partial Public Class DigiV00200F
                                     .Y2 = iTtenGrafuYMax
                                 End If
 
-                                .Draw = DrawSettings.flexDrawLine
+                                .Draw = DrawSettings.doLine
                             End If
 
                         Else
@@ -735,7 +735,7 @@ Partial Public Class DigiV00200F
                                 .PenColor = System.Drawing.Color.Blue
                                 .BrushColor = System.Drawing.Color.Blue
 
-                                .BrushStyle = BrushStyleSettings.flexBrushSolid
+                                .BrushStyle = BrushStyleSettings.bsSolid
                                 .Polygon = (.X1 - 5) & " " & (.Y1 - 7) & "," & .X1 & " " & .Y1 & "," & (.X1 + 5) & " " & (.Y1 - 7)
                             End If
 
@@ -766,7 +766,7 @@ Partial Public Class DigiV00200F
                                 If iTtenGrafuXMax = 0 And iTtenGrafuYMax = 0 And iTtenGrafuXMin = 0 And iTtenGrafuYMin = 0 Then
 
                                     If j > iTokuStartPos Then
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                        .TextAlign = DrawTextAlignSettings.tadRight
 
                                         iTtenGrafuXMax = CInt(.X1 - 200)
                                         iTtenGrafuYMax = CInt(.Y1)
@@ -774,7 +774,7 @@ Partial Public Class DigiV00200F
                                         iTtenGrafuXMin = CInt(.X1)
                                         iTtenGrafuYMin = CInt(.Y1 + 10)
                                     Else
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                        .TextAlign = DrawTextAlignSettings.tadLeft
 
                                         iTtenGrafuXMax = CInt(.X1)
                                         iTtenGrafuYMax = CInt(.Y1)
@@ -784,7 +784,7 @@ Partial Public Class DigiV00200F
                                     End If
                                 Else
                                     If j > iTokuStartPos Then
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                        .TextAlign = DrawTextAlignSettings.tadRight
 
                                         TtenGrafuXMax = CInt(.X1 - 200)
                                         TtenGrafuYMax = CInt(.Y1)
@@ -792,7 +792,7 @@ Partial Public Class DigiV00200F
                                         TtenGrafuXMin = CInt(.X1)
                                         TtenGrafuYMin = CInt(.Y1 + 10)
                                     Else
-                                        .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                        .TextAlign = DrawTextAlignSettings.tadLeft
 
                                         TtenGrafuXMax = CInt(.X1)
                                         TtenGrafuYMax = CInt(.Y1)
@@ -829,7 +829,7 @@ Partial Public Class DigiV00200F
                                     .Y2 = iTtenGrafuYMax
                                 End If
 
-                                .Draw = DrawSettings.flexDrawLine
+                                .Draw = DrawSettings.doLine
                             End If
 
                             ' In the 4-minute view, each second has two columns: the even one for
@@ -855,7 +855,7 @@ Partial Public Class DigiV00200F
                             .PenColor = System.Drawing.Color.Blue
                             .BrushColor = System.Drawing.Color.Blue
 
-                            .BrushStyle = BrushStyleSettings.flexBrushSolid
+                            .BrushStyle = BrushStyleSettings.bsSolid
                             .Polygon = (.X1 - 5) & " " & (.Y1 - 7) & "," & .X1 & " " & .Y1 & "," & (.X1 + 5) & " " & (.Y1 - 7)
                         End If
 
@@ -889,7 +889,7 @@ Partial Public Class DigiV00200F
                             If iTtenGrafuXMax = 0 And iTtenGrafuYMax = 0 And iTtenGrafuXMin = 0 And iTtenGrafuYMin = 0 Then
 
                                 If j > iTokuStartPos Then
-                                    .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                    .TextAlign = DrawTextAlignSettings.tadRight
 
                                     iTtenGrafuXMax = CInt(.X1 - 200)
                                     iTtenGrafuYMax = CInt(.Y1)
@@ -897,7 +897,7 @@ Partial Public Class DigiV00200F
                                     iTtenGrafuXMin = CInt(.X1)
                                     iTtenGrafuYMin = CInt(.Y1 + 10)
                                 Else
-                                    .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                    .TextAlign = DrawTextAlignSettings.tadLeft
 
                                     iTtenGrafuXMax = CInt(.X1)
                                     iTtenGrafuYMax = CInt(.Y1)
@@ -907,7 +907,7 @@ Partial Public Class DigiV00200F
                                 End If
                             Else
                                 If j > iTokuStartPos Then
-                                    .TextAlign = DrawTextAlignSettings.flexTextBaseRight
+                                    .TextAlign = DrawTextAlignSettings.tadRight
 
                                     TtenGrafuXMax = CInt(.X1 - 200)
                                     TtenGrafuYMax = CInt(.Y1)
@@ -915,7 +915,7 @@ Partial Public Class DigiV00200F
                                     TtenGrafuXMin = CInt(.X1)
                                     TtenGrafuYMin = CInt(.Y1 + 10)
                                 Else
-                                    .TextAlign = DrawTextAlignSettings.flexTextBaseLeft
+                                    .TextAlign = DrawTextAlignSettings.tadLeft
 
                                     TtenGrafuXMax = CInt(.X1)
                                     TtenGrafuYMax = CInt(.Y1)
@@ -952,7 +952,7 @@ Partial Public Class DigiV00200F
 
                             .Y1 = 345 - (MaxSpeed * 2)                             ' 最高速マーク表示位置
 
-                            .Draw = DrawSettings.flexDrawLine
+                            .Draw = DrawSettings.doLine
                         End If
 
                         dtStart = DateAdd(DateInterval.Second, iGrafWith, dtStart)

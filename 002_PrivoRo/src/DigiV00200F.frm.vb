@@ -302,7 +302,7 @@ Partial Public Class DigiV00200F
                 '' ②外枠罫線、タテ罫線
                 ''---------------------------------------------------------------
                 ' 速度表示
-                .TextAlign = DrawTextAlignSettings.taCenterTop
+                .TextAlign = DrawTextAlignSettings.tadCenter
                 .FontUnderline = False
                 .FontSize = 10
                 .FontBold = False
@@ -311,7 +311,7 @@ Partial Public Class DigiV00200F
                 .X1 = 75
                 .X1 = 75
 
-                .TextAlign = DrawTextAlignSettings.taRightTop
+                .TextAlign = DrawTextAlignSettings.tadRight
                 .FontSize = 12
                 .FontBold = True
                 .TextColor = Color.Black
@@ -360,7 +360,7 @@ Partial Public Class DigiV00200F
                     If StartTimeOLD = 0 Then
 
                         ' Mphを表示しなくなった 20/12/2011
-                        .TextAlign = DrawTextAlignSettings.taCenterTop
+                        .TextAlign = DrawTextAlignSettings.tadCenter
                         .FontSize = 10
                         .FontBold = False
                         .TextColor = Color.Black
@@ -407,12 +407,12 @@ Partial Public Class DigiV00200F
                     .Y1 = 353
 
                     If X = 560 Then
-                        .TextAlign = DrawTextAlignSettings.taLeftTop
+                        .TextAlign = DrawTextAlignSettings.tadLeft
                         .FontBold = False
                         .FontSize = 10
                         .TextOut = strDaytime
                     Else
-                        .TextAlign = DrawTextAlignSettings.taRightTop
+                        .TextAlign = DrawTextAlignSettings.tadRight
                         .FontBold = False
                         .FontSize = 10
                         ' On the fine scale pStartTime counts minutes, one per 120 px line,
@@ -542,7 +542,7 @@ Partial Public Class DigiV00200F
                 '' ⑦
                 ''---------------------------------------------------------------
                 ' 距離表示
-                .TextAlign = DrawTextAlignSettings.taCenterTop
+                .TextAlign = DrawTextAlignSettings.tadCenter
                 .FontSize = 10
                 .FontBold = False
                 ' Six lines from GKyoriY to 420, solid at both ends with texts 13 and 14
@@ -590,7 +590,7 @@ Partial Public Class DigiV00200F
                 ''---------------------------------------------------------------
                 ' 回転表示
 
-                .TextAlign = DrawTextAlignSettings.taCenterTop
+                .TextAlign = DrawTextAlignSettings.tadCenter
                 .FontSize = 10
                 .FontBold = False
 

@@ -63,13 +63,13 @@ Partial Public Class DigiV00200F
             .X2 = GPositionX
             .Y1 = 45
             .Y2 = 345
-            .Draw = VSDraw8Lib.DrawSettings.vsdLine
+            .Draw = VSDraw8Lib.DrawSettings.doLine
             .Y1 = 370
             .Y2 = 370 + 50
-            .Draw = VSDraw8Lib.DrawSettings.vsdLine
+            .Draw = VSDraw8Lib.DrawSettings.doLine
             .Y1 = 380 + 50
             .Y2 = 380 + 100
-            .Draw = VSDraw8Lib.DrawSettings.vsdLine
+            .Draw = VSDraw8Lib.DrawSettings.doLine
         End With
 
     End Sub

@@ -53,27 +53,27 @@ namespace VSDraw8Lib
         /// The two shorts and two floats are passed on unchanged and in the same order. This method
         /// does no conversion of units or coordinates.
         /// </summary>
-        public void MouseDown(short a, short b, float c, float d)
+        public void MouseDown(short Button, short Shift, float X, float Y)
         {
             if (null != m_MouseDownDelegate)
             {
-                m_MouseDownDelegate(a, b, c, d);
+                m_MouseDownDelegate(Button, Shift, X, Y);
                 return;
             }
         }
-        public void MouseMove(short a, short b, float c, float d)
+        public void MouseMove(short Button, short Shift, float X, float Y)
         {
             if (null != m_MouseMoveDelegate)
             {
-                m_MouseMoveDelegate(a, b, c, d);
+                m_MouseMoveDelegate(Button, Shift, X, Y);
                 return;
             }
         }
-        public void MouseUp(short a, short b, float c, float d)
+        public void MouseUp(short Button, short Shift, float X, float Y)
         {
             if (null != m_MouseUpDelegate)
             {
-                m_MouseUpDelegate(a, b, c, d);
+                m_MouseUpDelegate(Button, Shift, X, Y);
                 return;
             }
         }
@@ -81,30 +81,30 @@ namespace VSDraw8Lib
         /// The key code is passed by ref so a handler can change it, and the changed value goes
         /// back to the control. With no handler attached, the value is returned unchanged.
         /// </summary>
-        public void KeyDown(ref short a, short b)
+        public void KeyDown(ref short KeyCode, short Shift)
         {
             if (null != m_KeyDownDelegate)
             {
-                m_KeyDownDelegate(ref a, b);
+                m_KeyDownDelegate(ref KeyCode, Shift);
                 return;
             }
         }
         /// <summary>
         /// The character code is passed by ref, so a handler's change to it reaches the control.
         /// </summary>
-        public void KeyPress(ref short a)
+        public void KeyPress(ref short KeyAscii)
         {
             if (null != m_KeyPressDelegate)
             {
-                m_KeyPressDelegate(ref a);
+                m_KeyPressDelegate(ref KeyAscii);
                 return;
             }
         }
-        public void KeyUp(ref short a, short b)
+        public void KeyUp(ref short KeyCode, short Shift)
         {
             if (null != m_KeyUpDelegate)
             {
-                m_KeyUpDelegate(ref a, b);
+                m_KeyUpDelegate(ref KeyCode, Shift);
                 return;
             }
         }
@@ -154,8 +154,7 @@ namespace VSDraw8Lib
         bsDiagonalUp,
         bsDiagonalDown,
         bsCross,
-        bsDiagonalCross,
-        flexBrushSolid = bsSolid
+        bsDiagonalCross
     }
     public enum DrawActionSettings
     {
@@ -175,31 +174,24 @@ namespace VSDraw8Lib
     {
         tadLeft,
         tadCenter,
-        tadRight,
-        taLeftTop = tadLeft,
-        taCenterTop = tadCenter,
-        taRightTop = tadRight,
-        flexTextBaseLeft = tadLeft,
-        flexTextBaseRight = tadRight
+        tadRight
     }
     public enum DrawSettings
     {
         doNothing,
         doLine,
         doRectangle,
-        doEllipse,
-        flexDrawLine = doLine,
-        vsdLine = doLine
+        doEllipse
     }
     /// <summary>
     /// Each member is called through its DispId. Renaming a method here is harmless, but changing a
     /// DispId or reordering members breaks calls into the control.
     /// </summary>
-    [ComImport, Guid("905EF4F1-F1F9-46D3-B626-CD5BC0FE4CBE"), TypeLibType((short)0x1040)]
+    [ComImport, Guid("905EF4F1-F1F9-46D3-B626-CD5BC0FE4CBE"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IVSDraw
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [DispId(-552), TypeLibFunc((short)0x40)]
+        [DispId(-552), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void About();
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(-550)]
@@ -218,7 +210,7 @@ namespace VSDraw8Lib
         void let_Font([In, MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IFontDisp")] IFontDisp pVal);
         [MethodImpl(MethodImplOptions.InternalCall)]
         [SpecialName]
-        [DispId(28), TypeLibFunc((short)0x400)]
+        [DispId(28), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         void let_Picture([In, MarshalAs(UnmanagedType.Interface), ComAliasName("stdole.IPictureDisp")] IPictureDisp pVal);
         /// <summary>
         /// X2 and Y2 are optional variants. When they are omitted, nothing is marshalled for them,
@@ -256,7 +248,7 @@ namespace VSDraw8Lib
         [DispId(38)]
         void Copy();
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [DispId(39), TypeLibFunc((short)0x40)]
+        [DispId(39), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Print();
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(40)]
@@ -290,7 +282,7 @@ namespace VSDraw8Lib
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         [SpecialName]
-        [DispId(63), TypeLibFunc((short)0x400)]
+        [DispId(63), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         double get_TextWidth([MarshalAs(UnmanagedType.BStr)] string Text);
         [DispId(-515)]
         int hWnd { get; }
@@ -412,7 +404,7 @@ namespace VSDraw8Lib
         object AccessibleRole { get; set; }
         [MethodImpl(MethodImplOptions.InternalCall)]
         [SpecialName]
-        [DispId(62), TypeLibFunc((short)0x400)]
+        [DispId(62), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         double get_TextHeight([MarshalAs(UnmanagedType.BStr)] string Text);
     }
     public enum MousePointerSettings

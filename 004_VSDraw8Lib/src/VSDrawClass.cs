@@ -35,57 +35,57 @@ namespace VSDraw8Lib
         /// X2 and Y2 are optional VARIANTs marshaled as Struct; when omitted, interop passes a
         /// missing value and the control decides the end point.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1f)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(31)]
         public virtual extern void DrawLine(double X1, double Y1, [Optional, MarshalAs(UnmanagedType.Struct)] object X2, [Optional, MarshalAs(UnmanagedType.Struct)] object Y2);
         /// <summary>
         /// Radius1 and Radius2 are optional and marshaled as VARIANT, so callers may leave them
         /// out.
         /// </summary>
-        [DispId(0x20), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(32), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void DrawRectangle(double X1, double Y1, double X2, double Y2, [Optional, MarshalAs(UnmanagedType.Struct)] object Radius1, [Optional, MarshalAs(UnmanagedType.Struct)] object Radius2);
         /// <summary>
         /// Start and End are optional VARIANTs; omitting them leaves the arc range to the control.
         /// </summary>
-        [DispId(0x21), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(33), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void DrawEllipse(double X1, double Y1, double X2, double Y2, [Optional, MarshalAs(UnmanagedType.Struct)] object Start, [Optional, MarshalAs(UnmanagedType.Struct)] object End);
-        [DispId(0x22), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(34), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void DrawCircle(double CenterX, double CenterY, double Radius, [Optional, MarshalAs(UnmanagedType.Struct)] object Start, [Optional, MarshalAs(UnmanagedType.Struct)] object End);
-        [DispId(0x23), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(35), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void DrawPicture([MarshalAs(UnmanagedType.Interface)] [ComAliasName("stdole.IPictureDisp")] stdole.IPictureDisp Picture, double Left, double Top, double Width, double Height);
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x24)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(36)]
         public virtual extern void Clear();
-        [DispId(0x25), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(37), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Show();
-        [DispId(0x26), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(38), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Copy();
-        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x27), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(39), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Print();
         /// <summary>
         /// The file name is marshaled as a BSTR; a C# null reaches the control as a null BSTR.
         /// </summary>
         [DispId(40), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void LoadDoc([MarshalAs(UnmanagedType.BStr)] string FileName);
-        [DispId(0x29), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(41), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void SaveDoc([MarshalAs(UnmanagedType.BStr)] string FileName);
 
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x38)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(56)]
         public virtual extern void SetPageExtent(double PageWidth, double PageHeight);
         /// <summary>
         /// X and Y are passed by reference and overwritten in place with the converted values, so
         /// pass copies to keep the originals.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x39)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(57)]
         public virtual extern void ClientToPage(ref float X, ref float Y);
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x3a)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(58)]
         public virtual extern void PageToClient(ref float X, ref float Y);
-        [DispId(0x3d), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(61), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void PrintDoc();
 
         /// <summary>
         /// get_ with SpecialName makes this an indexed property getter taking the text as its
         /// argument.
         /// </summary>
-        [DispId(0x3f), MethodImpl(MethodImplOptions.InternalCall), SpecialName, TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
+        [DispId(63), MethodImpl(MethodImplOptions.InternalCall), SpecialName, TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern double get_TextWidth([MarshalAs(UnmanagedType.BStr)] string Text);
         [DispId(-515)]
         public virtual extern int hWnd { [MethodImpl(MethodImplOptions.InternalCall)] get; }
