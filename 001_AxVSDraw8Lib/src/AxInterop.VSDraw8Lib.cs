@@ -37,15 +37,15 @@ namespace AxVSDraw8Lib
         /// Backing delegate of ClickEvent. The add and remove accessors replace it as a whole
         /// through Delegate.Combine and Delegate.Remove.
         /// </summary>
-        private System.EventHandler AClickEvent;
-        private System.EventHandler ADblClick;
-        private _IVSDrawEvents_MouseDownEventHandler AMouseDownEvent;
-        private _IVSDrawEvents_MouseMoveEventHandler AMouseMoveEvent;
-        private _IVSDrawEvents_MouseUpEventHandler AMouseUpEvent;
-        private _IVSDrawEvents_KeyDownEventHandler AKeyDownEvent;
-        private _IVSDrawEvents_KeyPressEventHandler AKeyPressEvent;
-        private _IVSDrawEvents_KeyUpEventHandler AKeyUpEvent;
-        private System.EventHandler AScroll;
+        private System.EventHandler clickEvent;
+        private System.EventHandler dblClick;
+        private _IVSDrawEvents_MouseDownEventHandler mouseDownEvent;
+        private _IVSDrawEvents_MouseMoveEventHandler mouseMoveEvent;
+        private _IVSDrawEvents_MouseUpEventHandler mouseUpEvent;
+        private _IVSDrawEvents_KeyDownEventHandler keyDownEvent;
+        private _IVSDrawEvents_KeyPressEventHandler keyPressEvent;
+        private _IVSDrawEvents_KeyUpEventHandler keyUpEvent;
+        private System.EventHandler scroll;
 
         /// <summary>
         /// This CLSID string must stay identical to the one in the ClsidAttribute on the class,
@@ -221,7 +221,7 @@ namespace AxVSDraw8Lib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException(nameof(MouseIcon), System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return (System.Drawing.Image)GetPictureFromIPicture(this.ocx.MouseIcon);
+                return GetPictureFromIPicture(this.ocx.MouseIcon);
             }
             set
             {
@@ -247,7 +247,7 @@ namespace AxVSDraw8Lib
                 // returned instead.
                 if ((this.ocx != null) && this.PropsValid())
                 {
-                    return (System.Drawing.Font)GetFontFromIFont(this.ocx.Font);
+                    return GetFontFromIFont(this.ocx.Font);
                 }
                 return base.Font;
             }
@@ -860,7 +860,7 @@ namespace AxVSDraw8Lib
                 {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException(nameof(Picture), System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return (System.Drawing.Image)GetPictureFromIPicture(this.ocx.Picture);
+                return GetPictureFromIPicture(this.ocx.Picture);
             }
             set
             {
@@ -1374,14 +1374,14 @@ namespace AxVSDraw8Lib
             {
                 // Delegate.Combine returns a new delegate. Combining with a null field yields just
                 // the added handler.
-                this.AClickEvent = (System.EventHandler)System.Delegate.Combine(this.AClickEvent, value);
+                this.clickEvent = (System.EventHandler)System.Delegate.Combine(this.clickEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
                 // Delegate.Remove drops the last matching registration only. Removing a handler
                 // that was never added leaves the field unchanged.
-                this.AClickEvent = (System.EventHandler)System.Delegate.Remove(this.AClickEvent, value);
+                this.clickEvent = (System.EventHandler)System.Delegate.Remove(this.clickEvent, value);
             }
         }
 
@@ -1390,12 +1390,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.ADblClick = (System.EventHandler)System.Delegate.Combine(this.ADblClick, value);
+                this.dblClick = (System.EventHandler)System.Delegate.Combine(this.dblClick, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.ADblClick = (System.EventHandler)System.Delegate.Remove(this.ADblClick, value);
+                this.dblClick = (System.EventHandler)System.Delegate.Remove(this.dblClick, value);
             }
         }
 
@@ -1408,12 +1408,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AMouseDownEvent = (_IVSDrawEvents_MouseDownEventHandler)System.Delegate.Combine(this.AMouseDownEvent, value);
+                this.mouseDownEvent = (_IVSDrawEvents_MouseDownEventHandler)System.Delegate.Combine(this.mouseDownEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AMouseDownEvent = (_IVSDrawEvents_MouseDownEventHandler)System.Delegate.Remove(this.AMouseDownEvent, value);
+                this.mouseDownEvent = (_IVSDrawEvents_MouseDownEventHandler)System.Delegate.Remove(this.mouseDownEvent, value);
             }
         }
 
@@ -1422,12 +1422,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AMouseMoveEvent = (_IVSDrawEvents_MouseMoveEventHandler)System.Delegate.Combine(this.AMouseMoveEvent, value);
+                this.mouseMoveEvent = (_IVSDrawEvents_MouseMoveEventHandler)System.Delegate.Combine(this.mouseMoveEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AMouseMoveEvent = (_IVSDrawEvents_MouseMoveEventHandler)System.Delegate.Remove(this.AMouseMoveEvent, value);
+                this.mouseMoveEvent = (_IVSDrawEvents_MouseMoveEventHandler)System.Delegate.Remove(this.mouseMoveEvent, value);
             }
         }
 
@@ -1436,12 +1436,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AMouseUpEvent = (_IVSDrawEvents_MouseUpEventHandler)System.Delegate.Combine(this.AMouseUpEvent, value);
+                this.mouseUpEvent = (_IVSDrawEvents_MouseUpEventHandler)System.Delegate.Combine(this.mouseUpEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AMouseUpEvent = (_IVSDrawEvents_MouseUpEventHandler)System.Delegate.Remove(this.AMouseUpEvent, value);
+                this.mouseUpEvent = (_IVSDrawEvents_MouseUpEventHandler)System.Delegate.Remove(this.mouseUpEvent, value);
             }
         }
 
@@ -1450,12 +1450,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AKeyDownEvent = (_IVSDrawEvents_KeyDownEventHandler)System.Delegate.Combine(this.AKeyDownEvent, value);
+                this.keyDownEvent = (_IVSDrawEvents_KeyDownEventHandler)System.Delegate.Combine(this.keyDownEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AKeyDownEvent = (_IVSDrawEvents_KeyDownEventHandler)System.Delegate.Remove(this.AKeyDownEvent, value);
+                this.keyDownEvent = (_IVSDrawEvents_KeyDownEventHandler)System.Delegate.Remove(this.keyDownEvent, value);
             }
         }
 
@@ -1464,12 +1464,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AKeyPressEvent = (_IVSDrawEvents_KeyPressEventHandler)System.Delegate.Combine(this.AKeyPressEvent, value);
+                this.keyPressEvent = (_IVSDrawEvents_KeyPressEventHandler)System.Delegate.Combine(this.keyPressEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AKeyPressEvent = (_IVSDrawEvents_KeyPressEventHandler)System.Delegate.Remove(this.AKeyPressEvent, value);
+                this.keyPressEvent = (_IVSDrawEvents_KeyPressEventHandler)System.Delegate.Remove(this.keyPressEvent, value);
             }
         }
 
@@ -1478,12 +1478,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AKeyUpEvent = (_IVSDrawEvents_KeyUpEventHandler)System.Delegate.Combine(this.AKeyUpEvent, value);
+                this.keyUpEvent = (_IVSDrawEvents_KeyUpEventHandler)System.Delegate.Combine(this.keyUpEvent, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AKeyUpEvent = (_IVSDrawEvents_KeyUpEventHandler)System.Delegate.Remove(this.AKeyUpEvent, value);
+                this.keyUpEvent = (_IVSDrawEvents_KeyUpEventHandler)System.Delegate.Remove(this.keyUpEvent, value);
             }
         }
 
@@ -1496,12 +1496,12 @@ namespace AxVSDraw8Lib
             [MethodImpl(MethodImplOptions.Synchronized)]
             add
             {
-                this.AScroll = (System.EventHandler)System.Delegate.Combine(this.AScroll, value);
+                this.scroll = (System.EventHandler)System.Delegate.Combine(this.scroll, value);
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.AScroll = (System.EventHandler)System.Delegate.Remove(this.AScroll, value);
+                this.scroll = (System.EventHandler)System.Delegate.Remove(this.scroll, value);
             }
         }
 
@@ -1554,8 +1554,7 @@ namespace AxVSDraw8Lib
         }
 
         /// <summary>
-        /// Measures the text with the control's current settings. The control's return value is
-        /// cast to double.
+        /// Measures the text with the control's current settings.
         /// </summary>
         public virtual double get_TextHeight(string text)
         {
@@ -1563,13 +1562,11 @@ namespace AxVSDraw8Lib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException(nameof(get_TextHeight), System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double result = (double)this.ocx.get_TextHeight(text);
-            return result;
+            return this.ocx.get_TextHeight(text);
         }
 
         /// <summary>
-        /// Measures the text with the control's current settings. The result is cast to double
-        /// before it is returned.
+        /// Measures the text with the control's current settings.
         /// </summary>
         public virtual double get_TextWidth(string text)
         {
@@ -1577,8 +1574,7 @@ namespace AxVSDraw8Lib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException(nameof(get_TextWidth), System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double result = (double)this.ocx.get_TextWidth(text);
-            return result;
+            return this.ocx.get_TextWidth(text);
         }
 
         /// <summary>
@@ -1728,8 +1724,7 @@ namespace AxVSDraw8Lib
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException(nameof(DrawPicture), System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            stdole.IPictureDisp picture2 = (stdole.IPictureDisp)GetIPictureFromPicture(picture);
-            this.ocx.DrawPicture(picture2, left, top, width, height);
+            this.ocx.DrawPicture((stdole.IPictureDisp)GetIPictureFromPicture(picture), left, top, width, height);
         }
 
         public virtual void Clear()
@@ -1943,18 +1938,18 @@ namespace AxVSDraw8Lib
         /// </summary>
         internal void RaiseOnClickEvent(object sender, System.EventArgs e)
         {
-            if (this.AClickEvent != null)
+            if (this.clickEvent != null)
             {
                 // The sender from the multicaster is passed on unchanged.
-                this.AClickEvent(sender, e);
+                this.clickEvent(sender, e);
             }
         }
 
         internal void RaiseOnDblClick(object sender, System.EventArgs e)
         {
-            if (this.ADblClick != null)
+            if (this.dblClick != null)
             {
-                this.ADblClick(sender, e);
+                this.dblClick(sender, e);
             }
         }
 
@@ -1964,49 +1959,49 @@ namespace AxVSDraw8Lib
         /// </summary>
         internal void RaiseOnMouseDownEvent(object sender, _IVSDrawEvents_MouseDownEvent e)
         {
-            if (this.AMouseDownEvent != null)
+            if (this.mouseDownEvent != null)
             {
-                this.AMouseDownEvent(sender, e);
+                this.mouseDownEvent(sender, e);
             }
         }
 
         internal void RaiseOnMouseMoveEvent(object sender, _IVSDrawEvents_MouseMoveEvent e)
         {
-            if (this.AMouseMoveEvent != null)
+            if (this.mouseMoveEvent != null)
             {
-                this.AMouseMoveEvent(sender, e);
+                this.mouseMoveEvent(sender, e);
             }
         }
 
         internal void RaiseOnMouseUpEvent(object sender, _IVSDrawEvents_MouseUpEvent e)
         {
-            if (this.AMouseUpEvent != null)
+            if (this.mouseUpEvent != null)
             {
-                this.AMouseUpEvent(sender, e);
+                this.mouseUpEvent(sender, e);
             }
         }
 
         internal void RaiseOnKeyDownEvent(object sender, _IVSDrawEvents_KeyDownEvent e)
         {
-            if (this.AKeyDownEvent != null)
+            if (this.keyDownEvent != null)
             {
-                this.AKeyDownEvent(sender, e);
+                this.keyDownEvent(sender, e);
             }
         }
 
         internal void RaiseOnKeyPressEvent(object sender, _IVSDrawEvents_KeyPressEvent e)
         {
-            if (this.AKeyPressEvent != null)
+            if (this.keyPressEvent != null)
             {
-                this.AKeyPressEvent(sender, e);
+                this.keyPressEvent(sender, e);
             }
         }
 
         internal void RaiseOnKeyUpEvent(object sender, _IVSDrawEvents_KeyUpEvent e)
         {
-            if (this.AKeyUpEvent != null)
+            if (this.keyUpEvent != null)
             {
-                this.AKeyUpEvent(sender, e);
+                this.keyUpEvent(sender, e);
             }
         }
 
@@ -2016,9 +2011,9 @@ namespace AxVSDraw8Lib
         /// </summary>
         internal void RaiseOnScroll(object sender, System.EventArgs e)
         {
-            if (this.AScroll != null)
+            if (this.scroll != null)
             {
-                this.AScroll(sender, e);
+                this.scroll(sender, e);
             }
         }
     }
