@@ -231,9 +231,9 @@ namespace VSReport8Lib
     vsrPACenterMiddle = 7,
     vsrPARightMiddle = 8,
     vsrPAClip = 9,
-    vsrPAZoom = 10, // 0x0000000A
-    vsrPAStretch = 11, // 0x0000000B
-    vsrPATile = 12, // 0x0000000C
+    vsrPAZoom = 10,
+    vsrPAStretch = 11,
+    vsrPATile = 12,
   }
 
   public enum ReportInfoSettings
@@ -262,71 +262,71 @@ namespace VSReport8Lib
     vsrPSExecutive = 7,
     vsrPSA3 = 8,
     vsrPSA4 = 9,
-    vsrPSA4Small = 10, // 0x0000000A
-    vsrPSA5 = 11, // 0x0000000B
-    vsrPSB4 = 12, // 0x0000000C
-    vsrPSB5 = 13, // 0x0000000D
-    vsrPSFolio = 14, // 0x0000000E
-    vsrPSQuarto = 15, // 0x0000000F
-    vsrPS10x14 = 16, // 0x00000010
-    vsrPS11x17 = 17, // 0x00000011
-    vsrPSNote = 18, // 0x00000012
-    vsrPSEnv9 = 19, // 0x00000013
-    vsrPSEnv10 = 20, // 0x00000014
-    vsrPSEnv11 = 21, // 0x00000015
-    vsrPSEnv12 = 22, // 0x00000016
-    vsrPSEnv14 = 23, // 0x00000017
-    vsrPSCSheet = 24, // 0x00000018
-    vsrPSDSheet = 25, // 0x00000019
-    vsrPSESheet = 26, // 0x0000001A
-    vsrPSEnvDL = 27, // 0x0000001B
-    vsrPSEnvC5 = 28, // 0x0000001C
-    vsrPSEnvC3 = 29, // 0x0000001D
-    vsrPSEnvC4 = 30, // 0x0000001E
-    vsrPSEnvC6 = 31, // 0x0000001F
-    vsrPSEnvC65 = 32, // 0x00000020
-    vsrPSEnvB4 = 33, // 0x00000021
-    vsrPSEnvB5 = 34, // 0x00000022
-    vsrPSEnvB6 = 35, // 0x00000023
-    vsrPSEnvItaly = 36, // 0x00000024
-    vsrPSEnvMonarch = 37, // 0x00000025
-    vsrPSEnvPersonal = 38, // 0x00000026
-    vsrPSFanfoldUS = 39, // 0x00000027
-    vsrPSFanfoldStdGerman = 40, // 0x00000028
-    vsrPSFanfoldLglGerman = 41, // 0x00000029
-    vsrPSISOB4 = 42, // 0x0000002A
-    vsrPSJapanesePostcard = 43, // 0x0000002B
-    vsrPS9x11 = 44, // 0x0000002C
-    vsrPS10x11 = 45, // 0x0000002D
-    vsrPS15x11 = 46, // 0x0000002E
-    vsrPSEnvInvite = 47, // 0x0000002F
+    vsrPSA4Small = 10,
+    vsrPSA5 = 11,
+    vsrPSB4 = 12,
+    vsrPSB5 = 13,
+    vsrPSFolio = 14,
+    vsrPSQuarto = 15,
+    vsrPS10x14 = 16,
+    vsrPS11x17 = 17,
+    vsrPSNote = 18,
+    vsrPSEnv9 = 19,
+    vsrPSEnv10 = 20,
+    vsrPSEnv11 = 21,
+    vsrPSEnv12 = 22,
+    vsrPSEnv14 = 23,
+    vsrPSCSheet = 24,
+    vsrPSDSheet = 25,
+    vsrPSESheet = 26,
+    vsrPSEnvDL = 27,
+    vsrPSEnvC5 = 28,
+    vsrPSEnvC3 = 29,
+    vsrPSEnvC4 = 30,
+    vsrPSEnvC6 = 31,
+    vsrPSEnvC65 = 32,
+    vsrPSEnvB4 = 33,
+    vsrPSEnvB5 = 34,
+    vsrPSEnvB6 = 35,
+    vsrPSEnvItaly = 36,
+    vsrPSEnvMonarch = 37,
+    vsrPSEnvPersonal = 38,
+    vsrPSFanfoldUS = 39,
+    vsrPSFanfoldStdGerman = 40,
+    vsrPSFanfoldLglGerman = 41,
+    vsrPSISOB4 = 42,
+    vsrPSJapanesePostcard = 43,
+    vsrPS9x11 = 44,
+    vsrPS10x11 = 45,
+    vsrPS15x11 = 46,
+    vsrPSEnvInvite = 47,
     /// <summary>
     /// Values 48 and 49 are not defined. Code that walks this enum by integer must skip them.
     /// </summary>
-    vsrPSLetterExtra = 50, // 0x00000032
-    vsrPSLegalExtra = 51, // 0x00000033
-    vsrPSTabloidExtra = 52, // 0x00000034
-    vsrPSA4Extra = 53, // 0x00000035
-    vsrPSLetterTransverse = 54, // 0x00000036
-    vsrPSA4Transverse = 55, // 0x00000037
-    vsrPSLetterExtraTransverse = 56, // 0x00000038
-    vsrPSAPlus = 57, // 0x00000039
-    vsrPSBPlus = 58, // 0x0000003A
-    vsrPSLetterPlus = 59, // 0x0000003B
-    vsrPSA4Plus = 60, // 0x0000003C
-    vsrPSA5Transverse = 61, // 0x0000003D
-    vsrPSB5Transverse = 62, // 0x0000003E
-    vsrPSA3Extra = 63, // 0x0000003F
-    vsrPSA5Extra = 64, // 0x00000040
-    vsrPSB5Extra = 65, // 0x00000041
-    vsrPSA2 = 66, // 0x00000042
-    vsrPSA3Transverse = 67, // 0x00000043
-    vsrPSA3ExtraTransverse = 68, // 0x00000044
+    vsrPSLetterExtra = 50,
+    vsrPSLegalExtra = 51,
+    vsrPSTabloidExtra = 52,
+    vsrPSA4Extra = 53,
+    vsrPSLetterTransverse = 54,
+    vsrPSA4Transverse = 55,
+    vsrPSLetterExtraTransverse = 56,
+    vsrPSAPlus = 57,
+    vsrPSBPlus = 58,
+    vsrPSLetterPlus = 59,
+    vsrPSA4Plus = 60,
+    vsrPSA5Transverse = 61,
+    vsrPSB5Transverse = 62,
+    vsrPSA3Extra = 63,
+    vsrPSA5Extra = 64,
+    vsrPSB5Extra = 65,
+    vsrPSA2 = 66,
+    vsrPSA3Transverse = 67,
+    vsrPSA3ExtraTransverse = 68,
     /// <summary>
     /// 256 stands apart from the rest of the range, so a user-defined size cannot be mistaken for
     /// one of the sequential sizes.
     /// </summary>
-    vsrPSUser = 256, // 0x00000100
+    vsrPSUser = 256,
   }
 
   public enum RunningSumSettings
@@ -342,7 +342,7 @@ namespace VSReport8Lib
     /// -1 is the only negative value here. It marks a section that is not defined, so code that
     /// indexes by section type must exclude it first.
     /// </summary>
-    vsrUndefined = -1, // 0xFFFFFFFF
+    vsrUndefined = -1,
     vsrDetail = 0,
     vsrHeader = 1,
     vsrFooter = 2,
@@ -357,9 +357,9 @@ namespace VSReport8Lib
     vsrGroupHeader2 = 7,
     vsrGroupFooter2 = 8,
     vsrGroupHeader3 = 9,
-    vsrGroupFooter3 = 10, // 0x0000000A
-    vsrGroupHeader4 = 11, // 0x0000000B
-    vsrGroupFooter4 = 12, // 0x0000000C
+    vsrGroupFooter3 = 10,
+    vsrGroupHeader4 = 11,
+    vsrGroupFooter4 = 12,
   }
 
   /// <summary>

@@ -67,31 +67,31 @@ namespace VSReport8Lib
             }
         }
 
-        public void OnFormat(int a)
+        public void OnFormat(int SectionIndex)
         {
             if (m_OnFormatDelegate != null)
             {
-                m_OnFormatDelegate(a);
+                m_OnFormatDelegate(SectionIndex);
             }
         }
 
-        public void OnPrint(int a)
+        public void OnPrint(int SectionIndex)
         {
             if (m_OnPrintDelegate != null)
             {
-                m_OnPrintDelegate(a);
+                m_OnPrintDelegate(SectionIndex);
             }
         }
 
         /// <summary>
-        /// c is passed by reference so a handler can change it and the new value goes back to the
-        /// report. With no OnError handler, c returns unchanged.
+        /// Handled is passed by reference so a handler can change it and the new value goes back to
+        /// the report. With no OnError handler, Handled returns unchanged.
         /// </summary>
-        public void OnError(int a, string b, ref bool c)
+        public void OnError(int Number, string Description, ref bool Handled)
         {
             if (m_OnErrorDelegate != null)
             {
-                m_OnErrorDelegate(a, b, ref c);
+                m_OnErrorDelegate(Number, Description, ref Handled);
             }
         }
 
@@ -142,32 +142,12 @@ namespace VSReport8Lib
         /// </summary>
         private void Init()
         {
-            IConnectionPoint connectionPoint = null;
-            // Interface ID of the event interface, given as 16 raw bytes in Guid byte order. It
-            // must match what the report's connection point container expects.
-            Guid iid = new Guid(new byte[]
-            {
-                237,
-                111,
-                213,
-                239,
-                233,
-                224,
-                70,
-                79,
-                132,
-                119,
-                40,
-                47,
-                231,
-                102,
-                150,
-                189
-            });
+            // Interface ID of the event interface. It must match what the report's connection
+            // point container expects.
+            Guid iid = typeof(_IVSReportEvents).GUID;
             // A container that does not support this interface fails here, inside the caller's
             // add_ call.
-            m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
-            m_ConnectionPoint = connectionPoint;
+            m_ConnectionPointContainer.FindConnectionPoint(ref iid, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
@@ -175,7 +155,7 @@ namespace VSReport8Lib
         /// Adds a new sink even if the same delegate is already subscribed. It then fires once per
         /// subscription and needs one remove per subscription.
         /// </summary>
-        public void add_OnOpen(_IVSReportEvents_OnOpenEventHandler a)
+        public void add_OnOpen(_IVSReportEvents_OnOpenEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -198,7 +178,7 @@ namespace VSReport8Lib
                 sinkHelper.m_dwCookie = dwCookie;
                 // The delegate is assigned after Advise, so an event raised in between finds it
                 // null and is skipped.
-                sinkHelper.m_OnOpenDelegate = a;
+                sinkHelper.m_OnOpenDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -208,10 +188,10 @@ namespace VSReport8Lib
         }
 
         /// <summary>
-        /// Removes only the first helper whose OnOpen delegate equals a. A delegate that was never
+        /// Removes only the first helper whose OnOpen delegate equals handler. A delegate that was never
         /// added, or null, matches nothing and the call does nothing.
         /// </summary>
-        public void remove_OnOpen(_IVSReportEvents_OnOpenEventHandler a)
+        public void remove_OnOpen(_IVSReportEvents_OnOpenEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -229,8 +209,8 @@ namespace VSReport8Lib
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
                         // Helpers created for other events hold a null OnOpen delegate and are
-                        // skipped even when a equals their own handler.
-                        if ((sinkHelper.m_OnOpenDelegate != null) && (sinkHelper.m_OnOpenDelegate.Equals(a)))
+                        // skipped even when handler equals the delegate they carry.
+                        if ((sinkHelper.m_OnOpenDelegate != null) && (sinkHelper.m_OnOpenDelegate.Equals(handler)))
                         {
                             // The helper leaves the list before Unadvise. If Unadvise throws, the
                             // list no longer holds it.
@@ -266,7 +246,7 @@ namespace VSReport8Lib
         /// <summary>
         /// Same pattern as add_OnOpen, with the sink carrying only the OnClose delegate.
         /// </summary>
-        public void add_OnClose(_IVSReportEvents_OnCloseEventHandler a)
+        public void add_OnClose(_IVSReportEvents_OnCloseEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -283,7 +263,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnCloseDelegate = a;
+                sinkHelper.m_OnCloseDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -295,7 +275,7 @@ namespace VSReport8Lib
         /// <summary>
         /// Same pattern as remove_OnOpen, matching only helpers that carry an OnClose delegate.
         /// </summary>
-        public void remove_OnClose(_IVSReportEvents_OnCloseEventHandler a)
+        public void remove_OnClose(_IVSReportEvents_OnCloseEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -310,7 +290,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnCloseDelegate != null) && (sinkHelper.m_OnCloseDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnCloseDelegate != null) && (sinkHelper.m_OnCloseDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -334,7 +314,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void add_OnNoData(_IVSReportEvents_OnNoDataEventHandler a)
+        public void add_OnNoData(_IVSReportEvents_OnNoDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -351,7 +331,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnNoDataDelegate = a;
+                sinkHelper.m_OnNoDataDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -360,7 +340,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void remove_OnNoData(_IVSReportEvents_OnNoDataEventHandler a)
+        public void remove_OnNoData(_IVSReportEvents_OnNoDataEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -375,7 +355,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnNoDataDelegate != null) && (sinkHelper.m_OnNoDataDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnNoDataDelegate != null) && (sinkHelper.m_OnNoDataDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -399,7 +379,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void add_OnPage(_IVSReportEvents_OnPageEventHandler a)
+        public void add_OnPage(_IVSReportEvents_OnPageEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -416,7 +396,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnPageDelegate = a;
+                sinkHelper.m_OnPageDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -425,7 +405,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void remove_OnPage(_IVSReportEvents_OnPageEventHandler a)
+        public void remove_OnPage(_IVSReportEvents_OnPageEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -440,7 +420,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnPageDelegate != null) && (sinkHelper.m_OnPageDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnPageDelegate != null) && (sinkHelper.m_OnPageDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -464,7 +444,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void add_OnFormat(_IVSReportEvents_OnFormatEventHandler a)
+        public void add_OnFormat(_IVSReportEvents_OnFormatEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -481,7 +461,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnFormatDelegate = a;
+                sinkHelper.m_OnFormatDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -490,7 +470,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void remove_OnFormat(_IVSReportEvents_OnFormatEventHandler a)
+        public void remove_OnFormat(_IVSReportEvents_OnFormatEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -505,7 +485,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnFormatDelegate != null) && (sinkHelper.m_OnFormatDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnFormatDelegate != null) && (sinkHelper.m_OnFormatDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -529,7 +509,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void add_OnPrint(_IVSReportEvents_OnPrintEventHandler a)
+        public void add_OnPrint(_IVSReportEvents_OnPrintEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -546,7 +526,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnPrintDelegate = a;
+                sinkHelper.m_OnPrintDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -555,7 +535,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void remove_OnPrint(_IVSReportEvents_OnPrintEventHandler a)
+        public void remove_OnPrint(_IVSReportEvents_OnPrintEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -570,7 +550,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnPrintDelegate != null) && (sinkHelper.m_OnPrintDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnPrintDelegate != null) && (sinkHelper.m_OnPrintDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -598,7 +578,7 @@ namespace VSReport8Lib
         /// Same pattern as add_OnOpen. The handler receives the ref flag that OnError passes back
         /// to the report.
         /// </summary>
-        public void add_OnError(_IVSReportEvents_OnErrorEventHandler a)
+        public void add_OnError(_IVSReportEvents_OnErrorEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -615,7 +595,7 @@ namespace VSReport8Lib
 
                 m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
                 sinkHelper.m_dwCookie = dwCookie;
-                sinkHelper.m_OnErrorDelegate = a;
+                sinkHelper.m_OnErrorDelegate = handler;
                 m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally
@@ -624,7 +604,7 @@ namespace VSReport8Lib
             }
         }
 
-        public void remove_OnError(_IVSReportEvents_OnErrorEventHandler a)
+        public void remove_OnError(_IVSReportEvents_OnErrorEventHandler handler)
         {
             System.Threading.Monitor.Enter(this);
 
@@ -639,7 +619,7 @@ namespace VSReport8Lib
                         _IVSReportEvents_SinkHelper sinkHelper =
                             (_IVSReportEvents_SinkHelper)m_aEventSinkHelpers[i];
 
-                        if ((sinkHelper.m_OnErrorDelegate != null) && (sinkHelper.m_OnErrorDelegate.Equals(a)))
+                        if ((sinkHelper.m_OnErrorDelegate != null) && (sinkHelper.m_OnErrorDelegate.Equals(handler)))
                         {
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
@@ -706,12 +686,12 @@ namespace VSReport8Lib
         }
 
         /// <summary>
-        /// Throws InvalidCastException at construction if a is not a connection point container.
-        /// Nothing is advised until the first add.
+        /// Throws InvalidCastException at construction if source is not a connection point
+        /// container. Nothing is advised until the first add.
         /// </summary>
-        public _IVSReportEvents_EventProvider(object a)
+        public _IVSReportEvents_EventProvider(object source)
         {
-            m_ConnectionPointContainer = (IConnectionPointContainer)a;
+            m_ConnectionPointContainer = (IConnectionPointContainer)source;
         }
 
         /// <summary>
@@ -773,10 +753,7 @@ namespace VSReport8Lib
         public virtual extern void let_Font([MarshalAs(UnmanagedType.Interface), In, ComAliasName("stdole.IFontDisp")] stdole.IFontDisp pVal);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(29), SpecialName]
         public virtual extern void let_Picture([MarshalAs(UnmanagedType.Struct), In] object pVal);
-        /// <summary>
-        /// 0x2e is dispatch ID 46, the same as IField.SetZOrder.
-        /// </summary>
-        [DispId(0x2e), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(46), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void SetZOrder([In] bool Top);
     }
     [ComImport, Guid("231A354E-24FE-4FB7-853B-C4C211CCA19F"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
@@ -839,7 +816,7 @@ namespace VSReport8Lib
         void let_Font([MarshalAs(UnmanagedType.Interface), In, ComAliasName("stdole.IFontDisp")] stdole.IFontDisp pVal);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(29), SpecialName]
         void let_Picture([MarshalAs(UnmanagedType.Struct), In] object pVal);
-        [DispId(0x2e), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(46), MethodImpl(MethodImplOptions.InternalCall)]
         void SetZOrder([In] bool Top);
     }
     [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("55CE3D35-7FF1-4DAF-84F0-BCC31731C4EF")]
