@@ -20,9 +20,7 @@ Module CommonFunction
             arCtrl.AddRange(fncGetAllControls(ctrl))
         Next ctrl
 
-        Dim aryCtrls() As Control = CType(arCtrl.ToArray(GetType(Control)), Control())
-
-        Return aryCtrls
+        Return CType(arCtrl.ToArray(GetType(Control)), Control())
 
     End Function
 
@@ -52,7 +50,7 @@ Module CommonFunction
     '機能: 言語設定ファイルからダイアログタイトルとメッセージを読み込む関数
     '引数:　なし
     '戻値: gclRetOk - 正常, gclRetErr - 読み込めない値がある
-    Public Function fncLangageSet() As Long
+    Public Function fncLanguageSet() As Long
         Dim sbValue As New System.Text.StringBuilder(CommonHeader.gciIniStrMaxLength)
         Dim lngRet As Long = gclRetOk
 

@@ -20,11 +20,11 @@ Module CommonHeader
     Public Const gciIniStrMaxLength As Int32 = 256 '汎用文字列最大サイズ 
 
     Public gstrLanguageFilePath   As String '共通.iniファイルパス
-    Public gstrDialogTitle        As String '共通.iniファイル[錠剤][DialogTitle]から取得したデフォルトのダイアログタイトル
+    Public gstrDialogTitle        As String '共通.iniファイル[Common][DialogTitle]から取得したデフォルトのダイアログタイトル
 
     '複数個所から使用するユーザーソフトインデックス
     Public Const gcsDataFolderName   As String = "\C1DigiUserSoftData" 'データ(key)フォルダ
-    Public gstrIniFilePath           As String 'aQOS.exsiファイルのパス
+    Public gstrIniFilePath           As String 'DigiUserSoft.iniファイルのパス
     
     Public strMsgSubMain(,) As String = { _
         {"ErrEndMsg", ""}, _
@@ -42,7 +42,7 @@ Module CommonHeader
     Public strIniDataFolderTable(,) As String = { _
         {"PathName", "DataFolder"}, _
         {"PathName", "FilePath"}}
-    Public strIniStampable(,) As String = { _
+    Public strIniStampTable(,) As String = { _
         {"General", "LeftStamp"}, _
         {"General", "RightStamp"}}
 

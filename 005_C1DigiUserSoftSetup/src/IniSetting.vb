@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices
-Imports System.ComponentModel
-
 Partial Public Class IniSetting
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -28,8 +25,8 @@ Partial Public Class IniSetting
                 myDataPath = myBrowseFolder.SelectedPath
                 ' Appended only when absent, so picking the data folder itself is not nested:
                 ' "D:\Work" becomes "D:\Work\C1DigiUserSoftData".
-                If Not myDataPath.EndsWith("\C1DigiUserSoftData") Then
-                    myDataPath = myDataPath & "\C1DigiUserSoftData"
+                If Not myDataPath.EndsWith(gcsDataFolderName) Then
+                    myDataPath = myDataPath & gcsDataFolderName
                 End If
 
                 txtDataFolder.Text = myDataPath.Replace("\\", "\")
@@ -53,9 +50,9 @@ Partial Public Class IniSetting
 
         GetPrivateProfileString(strIniDataFolderTable(0, 0), strIniDataFolderTable(0, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
         txtDataFolder.Text = sbValue.ToString
-        GetPrivateProfileString(strIniStampable(0, 0), strIniStampable(0, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
+        GetPrivateProfileString(strIniStampTable(0, 0), strIniStampTable(0, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
         txtLeftStamp.Text = sbValue.ToString
-        GetPrivateProfileString(strIniStampable(1, 0), strIniStampable(1, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
+        GetPrivateProfileString(strIniStampTable(1, 0), strIniStampTable(1, 1), "", sbValue, sbValue.Capacity, gstrIniFilePath)
         txtRightStamp.Text = sbValue.ToString
     End Sub
 
@@ -76,8 +73,8 @@ Partial Public Class IniSetting
         For iLoop = 0 To strIniDataFolderTable.GetLength(0) - 1
             If WritePrivateProfileString(strIniDataFolderTable(iLoop, 0), strIniDataFolderTable(iLoop, 1), txtDataFolder.Text, gstrIniFilePath) = 0 Then intRet = 0
         Next
-        If WritePrivateProfileString(strIniStampable(0, 0), strIniStampable(0, 1), txtLeftStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
-        If WritePrivateProfileString(strIniStampable(1, 0), strIniStampable(1, 1), txtRightStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
+        If WritePrivateProfileString(strIniStampTable(0, 0), strIniStampTable(0, 1), txtLeftStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
+        If WritePrivateProfileString(strIniStampTable(1, 0), strIniStampTable(1, 1), txtRightStamp.Text, gstrIniFilePath) = 0 Then intRet = 0
 
         If intRet = 0 Then
             MsgBox(strMsgIniSetting(3, 1), MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, gstrDialogTitle)

@@ -1,14 +1,12 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices
-
 Module SubMain
 
     Public Sub main(ByVal strCmdLine() As String)
-        ' A return of 1 means the language file failed to load, so the message table may be empty
-        ' and fixed English text is used instead.
-        If fncLangageSet() = 1 Then
+        ' gclRetErr means the language file failed to load, so the message table may be empty and
+        ' fixed English text is used instead.
+        If fncLanguageSet() = gclRetErr Then
             If strMsgSubMain(0, 1) <> "" Then
                 MsgBox(strMsgSubMain(0, 1), MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, gstrDialogTitle)
             Else
@@ -50,7 +48,7 @@ Module SubMain
         ' An empty path also fails this test.
         If Not System.IO.File.Exists(gstrIniFilePath) Then
 
-            If fncExePathGet() <> 0 Then
+            If fncExePathGet() <> gclRetOk Then
                 MsgBox(strMsgSubMain(1, 1), MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, gstrDialogTitle)
                 End
             End If
@@ -63,10 +61,9 @@ Module SubMain
 
     ' '-----------------------------------------------------------------------------
     Private Function fncExePathGet() As Long
-        ' Returns 1 only when the user declines to pick again after choosing a folder without the
-        ' settings file; every other exit returns 0.
+        ' Returns gclRetErr only when the user declines to pick again after choosing a folder
+        ' without the settings file; every other exit returns gclRetOk.
         Dim myBrowseFolder As New FolderBrowserDialog
-        Dim returnCode As Long = 1
 
         myBrowseFolder.Description = strMsgSubMain(2, 1)
         myBrowseFolder.RootFolder = System.Environment.SpecialFolder.MyComputer
@@ -75,7 +72,7 @@ Module SubMain
 
         Do
             If myBrowseFolder.ShowDialog() = DialogResult.OK Then
-                gstrIniFilePath = myBrowseFolder.SelectedPath & "\\DigiUserSoft.ini"
+                gstrIniFilePath = myBrowseFolder.SelectedPath & "\DigiUserSoft.ini"
             Else
                 '-- Cancel!!
                 Exit Do
@@ -87,14 +84,12 @@ Module SubMain
             Else
                 '-- Cancel !?
                 If MsgBox(strMsgSubMain(3, 1), MsgBoxStyle.YesNo, gstrDialogTitle) <> MsgBoxResult.Yes Then
-                    fncExePathGet = returnCode
-                    Exit Function
+                    Return gclRetErr
                 End If
             End If
         Loop
 
-        returnCode = 0
-        fncExePathGet = returnCode
+        Return gclRetOk
     End Function
 
 End Module

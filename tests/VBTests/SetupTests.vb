@@ -32,7 +32,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub LanguageFileFillsTheMessageTablesOrFails()
-        Assert.Equal(0L, fncLangageSet())
+        Assert.Equal(0L, fncLanguageSet())
         Assert.Equal("データ保存先のドライブが存在しません。", strMsgIniSetting(1, 1))
         Assert.Equal("DigiUserSoft.ini のあるフォルダを選択して下さい。", strMsgSubMain(2, 1))
         Assert.Equal("C1DigiUserSoft 設定", gstrDialogTitle)
@@ -40,7 +40,7 @@ Public Class SetupTests
         Dim lang As String = Path.Combine(Path.GetDirectoryName(GetType(SubMain).Assembly.Location), "Common.ini")
         File.Move(lang, lang & ".off")
         Try
-            Assert.Equal(1L, fncLangageSet())
+            Assert.Equal(1L, fncLanguageSet())
             Assert.Equal("", strMsgSubMain(0, 1))
         Finally
             File.Move(lang & ".off", lang)
@@ -80,7 +80,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub BrowseAppendsTheDataFolderNameOnce()
-        fncLangageSet()
+        fncLanguageSet()
         Dim form As New IniSetting
         form.Show()
         Using New ModalCloser(Nothing, form, accept:=True)
@@ -93,7 +93,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub SaveWritesTheKeysOrReportsWhatFails()
-        fncLangageSet()
+        fncLanguageSet()
         Dim dir As String = NewFolder()
         gstrIniFilePath = Path.Combine(dir, "DigiUserSoft.ini")
         File.WriteAllText(gstrIniFilePath, IniText(""))
