@@ -14,7 +14,7 @@ using System.Windows.Forms;
 
 namespace VSPrinter8Lib
 {
-    public enum PaperSizeSettings { pprA4 = 9, vsPaperA4 = 9 }
+    public enum PaperSizeSettings { pprA4 = 9 }
     public enum OrientationSettings { orPortrait, orLandscape }
     public enum PageBorderSettings { pbNone }
     public enum BrushStyleSettings { bsSolid, bsTransparent }

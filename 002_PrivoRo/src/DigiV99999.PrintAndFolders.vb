@@ -484,7 +484,7 @@ Partial Public Class DigiV99999
             'ｾｯﾄｱｯﾌﾟ
             With objForm.VSPrinter
                 .Zoom = 70
-                .PaperSize = VSPrinter8Lib.PaperSizeSettings.vsPaperA4
+                .PaperSize = VSPrinter8Lib.PaperSizeSettings.pprA4
                 .Orientation = VSPrinter8Lib.OrientationSettings.orPortrait
                 .PageBorder = VSPrinter8Lib.PageBorderSettings.pbNone
                 .MarginBottom = 0
