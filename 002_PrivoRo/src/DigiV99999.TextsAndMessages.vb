@@ -608,7 +608,7 @@ Partial Public Class DigiV99999
 
         Try
 
-            wStrMsgDat = FncIniApiStr(gcsMassage, pMsgCod, grPathName.StrLanguageFile, pErrMsg)
+            wStrMsgDat = FncIniApiStr(gcsMessage, pMsgCod, grPathName.StrLanguageFile, pErrMsg)
 
             'データを「,」で分解する
             wStrMsgAre = Split(wStrMsgDat, ",", 3)
@@ -698,11 +698,11 @@ Partial Public Class DigiV99999
 
         Try
             enc = System.Text.Encoding.GetEncoding("Shift_JIS")
-            MsgWork1 = FncIniApiStr(gcsMassage, gckOutbreak, grPathName.StrLanguageFile, pErrMsg)
-            MsgWork2 = FncIniApiStr(gcsMassage, gckContents, grPathName.StrLanguageFile, pErrMsg)
-            MsgWork3 = FncIniApiStr(gcsMassage, gckReboot, grPathName.StrLanguageFile, pErrMsg)
+            MsgWork1 = FncIniApiStr(gcsMessage, gckOutbreak, grPathName.StrLanguageFile, pErrMsg)
+            MsgWork2 = FncIniApiStr(gcsMessage, gckContents, grPathName.StrLanguageFile, pErrMsg)
+            MsgWork3 = FncIniApiStr(gcsMessage, gckReboot, grPathName.StrLanguageFile, pErrMsg)
             MsgWork = MsgWork1 & pMsgArea & vbNewLine & MsgWork2 & pMsgMsg & vbNewLine & MsgWork3
-            MsgBox(MsgWork, vbExclamation, FncIniApiStr(gcsMassage, gcsTitol, grPathName.StrLanguageFile, pErrMsg))
+            MsgBox(MsgWork, vbExclamation, FncIniApiStr(gcsMessage, gcsTitle, grPathName.StrLanguageFile, pErrMsg))
             'エラーログの出力
             System.IO.File.AppendAllText(grPathName.StrFilePath.ToString & "\Data\Public\Temp\" & "Error.log", "発生日時　：" & Now & vbNewLine & MsgWork, enc)
 

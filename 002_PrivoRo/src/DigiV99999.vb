@@ -122,8 +122,8 @@ Partial Public Class DigiV99999
     Public Const gckAdminName12 As String = "AdminName12"       ' 管理者名１２
     Public Const gckAdminPass12 As String = "AdminPass12"       ' 管理者パスワード１２
 
-    Public Const gckLeftStamp As String = "LeftStamp"           ' 囁茜印（左）
-    Public Const gckRightStamp As String = "RightStamp"         ' 囁茜印（右）
+    Public Const gckLeftStamp As String = "LeftStamp"           ' 捺印（左）
+    Public Const gckRightStamp As String = "RightStamp"         ' 捺印（右）
     Public Const gcsPathName As String = "PathName"             ' レジストリ経路
     Public Const gckDataFolder As String = "DataFolder"         ' Dataフォルダ
     Public Const gckFilePath As String = "FilePath"             ' ファイル・パス
@@ -139,8 +139,8 @@ Partial Public Class DigiV99999
     Public Const gckLogSavePeriod As String = "LogSavePeriod"   ' ログ情報保存期間
     Public Const gckExecMode As String = "ExecMode"             ' 実行モード
 
-    Public Const gcsMassage As String = "MASSAGE"               ' メッセージ
-    Public Const gcsTitol As String = "TITLE"                   ' タイトル
+    Public Const gcsMessage As String = "MASSAGE"               ' メッセージ
+    Public Const gcsTitle As String = "TITLE"                   ' タイトル
     Public Const gckOutbreak As String = "OUTBREAK"             ' 電源遮断
     Public Const gckContents As String = "CONTENTS"             ' 内容
     Public Const gckReboot As String = "REBOOT"                 ' 再起動要求
