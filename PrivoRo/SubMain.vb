@@ -8,10 +8,6 @@ Module SubMain
 
     Public CLS99999 As DigiV99999
 
-    '起動引数で指定できる画面ID
-    Public Const PG_FormID_DigiV01300F As String = "DigiV01300F"     'カード初期化
-    Public Const PG_FormID_DigiV01810F As String = "DigiV01810F"     'バックアップ・データ取込
-
     Public Sub Main(ByVal strCmdLine() As String)
         Dim strErrMsg As String = ""
         Dim intRWNumber As Integer = 0
@@ -31,7 +27,7 @@ Module SubMain
 
         Application.EnableVisualStyles()
         ' 画面はダイアログ: 戻る(CancelButton)で閉じる
-        If strCmdLine.Length > 0 AndAlso strCmdLine(0) = PG_FormID_DigiV01300F Then
+        If strCmdLine.Length > 0 AndAlso strCmdLine(0) = DigiV99999.PG_FormID_1300 Then
             Call New DigiV01300F().ShowDialog()
         Else
             Call New DigiV01810F().ShowDialog()
