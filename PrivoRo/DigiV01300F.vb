@@ -68,7 +68,6 @@ Public Class DigiV01300F
         Dim iRet As Integer                     'カード処理戻り値
 
         Dim intFunctionCode As Integer = 1
-        Dim inti As Integer
         Dim inthandle As Integer
         Dim CrewCode As Integer                 '乗務員コード
         Dim pErrMSg As String = ""              'エラーメッセージ格納領域
@@ -77,8 +76,6 @@ Public Class DigiV01300F
         Dim intForce As Integer
 
         '高速ＵＳＢ用
-        Dim intDeviceCode As Integer
-        Dim ipara As Integer
 
 
         Dim strMsg() As String

@@ -90,9 +90,6 @@ Public Class DigiV01800F
 
     Private Sub cmdBuckUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuckUp.Click
         Dim strMSGBuf As String
-        Dim now As Date
-        Dim nowStr As String
-        Dim originalfilename As String
         Dim dst As String
 
         Try
@@ -106,9 +103,7 @@ Public Class DigiV01800F
             End If
 
             If chkDateFolder.Checked Then
-                now = DateTime.Now.Date
-                nowStr = now.ToString("yyyyMMdd")
-                dst = txtBuckUp.Text & "\" & nowStr     '20190523 ディレクトリ区切り"/"⇒"\"にする
+                dst = txtBuckUp.Text & "\" & DateTime.Now.Date.ToString("yyyyMMdd")     '20190523 ディレクトリ区切り"/"⇒"\"にする
             Else
                 dst = txtBuckUp.Text
             End If
@@ -144,8 +139,7 @@ Public Class DigiV01800F
             dst = dst & "\C1DigiUserSoft.ini"
             ' This runs after CopyDirectory, so the target folder already exists. Overwrite is on,
             ' so an earlier copy of the ini is replaced.
-            originalfilename = CLS99999.gcIniName
-            My.Computer.FileSystem.CopyFile(originalfilename, dst, True)
+            My.Computer.FileSystem.CopyFile(CLS99999.gcIniName, dst, True)
             CLS99999.FncReadErrMsg(18004, strMSGBuf)
 
             '入力されたバックアップ先を保存

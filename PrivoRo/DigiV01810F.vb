@@ -85,23 +85,21 @@ Public Class DigiV01810F
 
             Dim strCopyPath As String
             If chkDateFolder.Checked Then
-                Dim GCdt As DateTime = Date.Now.Date
                 ' For example, "D:\Backup" becomes "D:\Backup\" followed by eight digits, year
                 ' then month then day.
-                Dim strDate As String = GCdt.ToString("yyyyMMdd")
+                Dim strDate As String = Date.Now.Date.ToString("yyyyMMdd")
                 strCopyPath = txtBuckUp.Text & "\" & strDate
             Else
                 strCopyPath = txtBuckUp.Text
             End If
 
 
-            Dim strDirve As String
             ' The check is on the base folder, not on strCopyPath. With the date option on, the
-            ' dated subfolder is left for CopyDirectory to create. Only a return of 6 creates the
+            ' dated subfolder is left for CopyDirectory to create. Only a return of Yes creates the
             ' base folder; any other answer skips the copy.
             If Not Directory.Exists(txtBuckUp.Text) Then
                 '报错：文件夹不存在，建立新的文件夹?
-                If CLS99999.FncReadErrMsg(18001, strErrMsg) = 6 Then
+                If CLS99999.FncReadErrMsg(18001, strErrMsg) = MsgBoxResult.Yes Then
                     '新建文件夹
                     Directory.CreateDirectory(txtBuckUp.Text)
                 Else
@@ -109,7 +107,7 @@ Public Class DigiV01810F
                 End If
             ElseIf Directory.Exists(strCopyPath) Then
                 '文件夹存在,问是不是覆盖
-                If CLS99999.FncReadErrMsg(18002, strErrMsg) = 7 Then Exit Sub
+                If CLS99999.FncReadErrMsg(18002, strErrMsg) = MsgBoxResult.No Then Exit Sub
             End If
             'backup
             '2008.03.31 バックアップ用フォルダーの作成は、プログラムで行わず、Microsoft製フレームワークに委譲
@@ -120,8 +118,7 @@ Public Class DigiV01810F
             ' The INI copy goes into the folder the directory copy just filled. A cancelled copy
             ' throws OperationCanceledException, which is swallowed below, so this step and the
             ' saved path are skipped.
-            strDirve = CLS99999.gcIniName
-            My.Computer.FileSystem.CopyFile(strDirve, strCopyPath, True)
+            My.Computer.FileSystem.CopyFile(CLS99999.gcIniName, strCopyPath, True)
 
             Call CLS99999.FncReadErrMsg(18004, strErrMsg)
             ' The backup path is written to the INI only after both copies succeed.

@@ -30,9 +30,6 @@ Partial Public Class DigiV99999
 
         Dim rtc As Integer
 
-        Dim strSchYmd As String
-        Dim strSchCrewCode As String
-        Dim strSchCarCode As String
 
         Dim strFileNm() As String
 
@@ -369,9 +366,7 @@ Partial Public Class DigiV99999
     '-------------------------------------------------------------------------------
     Public Function FncDLLErr(ByVal pRec As Integer) As Boolean
 
-        Dim strMsg As String
         Dim cWork1() As String
-        Dim rtn As Integer
 
         Dim sPath As String = ""
         Dim sMsg As String

@@ -581,7 +581,6 @@ Partial Public Class DigiV99999
         Dim dtmPrintStartDate As Date
         Dim dtmPrintEndDate As Date
         Dim lngTotalPage As Long
-        Dim lngPrintPage As Integer
 
         ' Prints one entry: loads its record, expands it, builds the stop-time list, then prints
         ' one page per time span. Returns M99_PRINT_ERR only for a DLL code that FncDLLErr
