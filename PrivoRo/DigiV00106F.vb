@@ -6,7 +6,7 @@ Public Class DigiV00106F
     '############################################
     '## タイマーイベント
     '############################################
-    Private Sub TimSize_Tick1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimSize.Tick
+    Private Sub TimSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimSize.Tick
         ' The designer enables this timer, so every tick reapplies the height.
         Try
             Dim fm2 As System.Drawing.Rectangle

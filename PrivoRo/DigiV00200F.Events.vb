@@ -19,7 +19,6 @@ Partial Public Class DigiV00200F
 
 		'終了処理 
 		intRET = 0
-		Dim w_strSQL As String = ""
 
 		Try
 
@@ -249,7 +248,6 @@ Partial Public Class DigiV00200F
 	'------------------
 	Private Sub CmdRun_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CmdRun_Degi.Click
 		Try
-			Dim w_strSQL As String = ""
 
 			'デジ日報データのカナを修正した時　DBの値を更新する
 			If FncDejiChk() = False Then Exit Sub

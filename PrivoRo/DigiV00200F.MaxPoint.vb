@@ -48,7 +48,6 @@ Partial Public Class DigiV00200F
         Dim iIdoVap2_G As Integer
 
         Dim MaxSpeed05 As Integer = 0               '//最高速05秒
-        Dim iDate As Integer = 0                    'チェック用
         Dim MaxSpeed As Integer                     '//最高速
         Dim DSPEED As Integer = 0                   '//最高速数値格納ワーク
 

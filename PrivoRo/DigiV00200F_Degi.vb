@@ -164,7 +164,6 @@ Partial Public Class DigiV00200F
         Dim intTurn As Integer
         Dim TmpArray() As String        'ファイル名をスプリットする為に使用(文字列配列用)
         Dim NewFileName As String = ""  '新規コピーファイル名
-        Dim strComp As String = ""
         Dim strTarget As String = ""
         Dim strDirName As String = ""
         Dim strFileName As String = ""

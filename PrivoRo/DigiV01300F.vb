@@ -32,9 +32,7 @@ Public Class DigiV01300F
         'コントロールの使用禁止時の背景色設定をＧＲＡＹにするサブルーチン
         'ファンクションから抜けてくる場合、その都度さらう
         Dim pErrMSg As String = ""        'エラーメッセージ格納領域
-        Dim pMsg As String = ""
 
-        Dim bresult As Integer = 0
 
         Try
             CLS99999.FncFormCtlMuteSet(Me, pErrMSg)

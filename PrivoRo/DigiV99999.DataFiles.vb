@@ -74,7 +74,6 @@ Partial Public Class DigiV99999
                     'ファイルリスト毎に処理
                     For Each pFile In files
 
-                        Dim models As String = ""
 
                         '乗務員競合フラグ
                         flgDriver = False
@@ -371,7 +370,6 @@ Partial Public Class DigiV99999
         Dim sPath As String = ""
         Dim sMsg As String
         Dim sMsgL As String
-        Dim rs As String = ""
         Dim r As String
         Dim rr As String
         Dim rc As Integer = 0

@@ -67,7 +67,6 @@ Partial Public Class DigiV99999
         Dim MapX1 As Object = MapX0 + gckBuzzerHzMid_Min
         Dim MapXA2 As Object = MapXA1 + 2000
         Dim MapX2 As Object = MapX1 + gckBuzzerHzMid_Min
-        Dim MapX2Mid As Object = MapX2 + 1500
         Dim MapXA3 As Object = MapXA2 + 2000
         Dim MapX3 As Object = MapX2 + gckBuzzerHzMid_Mid
         Dim MapX4 As Object = MapX3 + gckBuzzerHzMid_Min
@@ -89,8 +88,6 @@ Partial Public Class DigiV99999
         Dim PrintPageNumber As Integer = basepoint + 9595
         Dim LOutput() As String
         Dim StrSub As String = ""
-        Dim sDoutaiCd As String = ""
-        Dim sSyaryoCd As String = ""
         Dim SFormKey As String = "DigiV99999F"
         Dim LDataSerial As UInteger
 

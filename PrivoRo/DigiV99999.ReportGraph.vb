@@ -46,7 +46,6 @@ Partial Public Class DigiV99999
         Dim wStartVpos1 As Integer = clngLeftVpos0
 
         Dim wVerFrameHight As Integer = 250
-        Dim wVerFrameTime As Integer = 200
         Dim wDegiHeight As Integer = gcTriasStartEnd
         Dim wSectionHeight As Integer = 150
 
@@ -55,7 +54,6 @@ Partial Public Class DigiV99999
         Dim wTimeDivison As Integer = gcTriasStartEnd             '1時間ごとの時間目盛分刻み
         Dim wLine30minSpace As Integer = CInt(wTimeDivison / 2)
         Dim wLine15minSpace As Integer = CInt(wTimeDivison / 4)
-        Dim wLine3minSpace As Integer = CInt(wTimeDivison / 20)
         Dim wKey As String
         Dim wStr() As String = Nothing
         Dim wErrKey As String = ""
