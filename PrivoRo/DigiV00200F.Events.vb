@@ -368,7 +368,7 @@ Partial Public Class DigiV00200F
 		End Try
 	End Sub
 
-	Private Sub SubMerisai_Degi_Changed(sender As Object, e As EventArgs) Handles CmbCrew_Degi.TextChanged, CmbCrew_Degi.SelectedIndexChanged, TxtArea1_Degi.TextChanged, TxtArea2_Degi.TextChanged, TxtArea3_Degi.TextChanged, TxtArea4_Degi.TextChanged, TxtArea5_Degi.TextChanged, TxtArea6_Degi.TextChanged, TxtArea7_Degi.TextChanged, TxtArea8_Degi.TextChanged, CmbAssistant_Degi.TextChanged, CmbAssistant_Degi.SelectedIndexChanged
+	Private Sub SubMeisai_Degi_Changed(sender As Object, e As EventArgs) Handles CmbCrew_Degi.TextChanged, CmbCrew_Degi.SelectedIndexChanged, TxtArea1_Degi.TextChanged, TxtArea2_Degi.TextChanged, TxtArea3_Degi.TextChanged, TxtArea4_Degi.TextChanged, TxtArea5_Degi.TextChanged, TxtArea6_Degi.TextChanged, TxtArea7_Degi.TextChanged, TxtArea8_Degi.TextChanged, CmbAssistant_Degi.TextChanged, CmbAssistant_Degi.SelectedIndexChanged
 		Try
 
 			' Any edit, including text set by code, marks the screen as changed.
@@ -377,7 +377,7 @@ Partial Public Class DigiV00200F
 			End If
 
 		Catch excdone As System.Exception
-			Call CLS99999.FncRebootErrMsg("DigiV00200F.SubMerisai_Degi_Changed", Err.Description)
+			Call CLS99999.FncRebootErrMsg("DigiV00200F.SubMeisai_Degi_Changed", Err.Description)
 		End Try
 	End Sub
 	'--------------------------------------------------

@@ -159,7 +159,7 @@ Partial Public Class DigiV00200F
     '''	<retmks>ファイル名 = 乗務員コード + 車両コード + 連番(3桁) + .bin			</retmks>
     ''--------------------------------------------------------------------------------
     Private Sub SubDegiUp()
-        Dim TmpSouKomotoku As Boolean = False
+        Dim TmpSameDriver As Boolean = False
         Dim TmpTimeF As DateTime
         Dim intTurn As Integer
         Dim TmpArray() As String        'ファイル名をスプリットする為に使用(文字列配列用)
@@ -195,9 +195,9 @@ Partial Public Class DigiV00200F
 
             '基本情報の設定
             If CLS99999.gdtBasic(0).DriverCode = CmbCrew_Degi.SelectedValue Then
-                TmpSouKomotoku = True
+                TmpSameDriver = True
             Else
-                TmpSouKomotoku = False
+                TmpSameDriver = False
             End If
             With CLS99999.gdtBasic(0)
                 .DriverCode = CmbCrew_Degi.SelectedValue
@@ -246,7 +246,7 @@ Partial Public Class DigiV00200F
             End If
 
             '基本情報を比較、同一なら「情報更新」の処理は行わない 
-            If TmpSouKomotoku = False Then
+            If TmpSameDriver = False Then
 
 
                 'ファイル名にに車両コード、乗務員コードを利用する為セットされているか確認
